@@ -45,7 +45,7 @@ Partial Public Class MainForm
         FileBarSubItem.Caption = Translator.MainInstance.TranslateString(FileBarSubItem.Caption)
         EditBarSubItem.Caption = Translator.MainInstance.TranslateString(EditBarSubItem.Caption)
         ToolsBarSubItem.Caption = Translator.MainInstance.TranslateString(ToolsBarSubItem.Caption)
-        HelpBarSubItem.Caption = Translator.MainInstance.TranslateString(HelpBarSubItem.Caption)
+        w.Caption = Translator.MainInstance.TranslateString(w.Caption)
         AboutBarButtonItem.Caption = Translator.MainInstance.TranslateString(AboutBarButtonItem.Caption)
         SupportBarButtonItem.Caption = Translator.MainInstance.TranslateString(SupportBarButtonItem.Caption)
         SettingsBarButtonItem.Caption = Translator.MainInstance.TranslateString(SettingsBarButtonItem.Caption)
@@ -172,4 +172,368 @@ Partial Public Class MainForm
             e.Link.Item.Appearance.ForeColor = Color.FromArgb(0, 128, 0)
         End If
     End Sub
+
+    Private Sub MainForm_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+        Translate()
+        LoadAvailableLanguages()
+
+        Bar6.Visible = LicenseManager.CurrentLicense = LicenseType.Demo
+        ConnectEmptyPage(XtraTabPage1)
+
+        ' Files given on the command line, such as those of an associated extension, open at start.
+        For Each argument As String In Environment.GetCommandLineArgs().Skip(1)
+            If File.Exists(argument) Then OpenFile(argument)
+        Next
+        UpdateViewerCommands()
+    End Sub
+
+#Region "Tabs and viewers"
+
+    Private Function GetViewer(ByVal page As DevExpress.XtraTab.XtraTabPage) As Common.Viewer
+        If page Is Nothing Then Return Nothing
+        Return page.Controls.OfType(Of Common.Viewer)().FirstOrDefault()
+    End Function
+
+    Private Function SelectedViewer() As Common.Viewer
+        Return GetViewer(XtraTabControl1.SelectedTabPage)
+    End Function
+
+    ''' <summary>
+    ''' An empty page holds the drop label; files dropped on it open in that page.
+    ''' </summary>
+    Private Sub ConnectEmptyPage(ByVal page As DevExpress.XtraTab.XtraTabPage)
+        For Each label As LabelControl In page.Controls.OfType(Of LabelControl)()
+            AddHandler label.DragEnter, AddressOf DragLabel_DragEnter
+            AddHandler label.DragDrop, AddressOf DragLabel_DragDrop
+        Next
+    End Sub
+
+    Private Function AddEmptyPage() As DevExpress.XtraTab.XtraTabPage
+        Dim page As New DevExpress.XtraTab.XtraTabPage()
+        page.Text = Translator.MainInstance.TranslateString("New")
+        Dim label As New LabelControl()
+        label.AllowDrop = True
+        label.Appearance.Font = DragLabel.Appearance.Font
+        label.Appearance.TextOptions.HAlignment = DragLabel.Appearance.TextOptions.HAlignment
+        label.Appearance.TextOptions.VAlignment = DragLabel.Appearance.TextOptions.VAlignment
+        label.AutoSizeMode = LabelAutoSizeMode.None
+        label.Dock = DockStyle.Fill
+        label.Text = DragLabel.Text
+        page.Controls.Add(label)
+        ConnectEmptyPage(page)
+        XtraTabControl1.TabPages.Add(page)
+        Return page
+    End Function
+
+    ''' <summary>
+    ''' Opens the file in the selected page when it is empty, else in a new page. The viewer class
+    ''' comes from the file's extension; a viewer whose plug-in is missing offers to install it and
+    ''' opens nothing.
+    ''' </summary>
+    Private Sub OpenFile(ByVal filePath As String)
+        Dim viewerType As Type = TypesManager.GetViewerType(Path.GetExtension(filePath))
+        If viewerType Is Nothing Then
+            XtraMessageBox.Show(String.Format(Translator.MainInstance.TranslateString("There is no viewer for files of type {0}."), Path.GetExtension(filePath)),
+                                Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Return
+        End If
+
+        For Each required As Common.RequiredPluginAttribute In viewerType.GetCustomAttributes(GetType(Common.RequiredPluginAttribute), False)
+            If Not PluginsManager.IsPluginInstalled(required.Name) Then
+                If XtraMessageBox.Show(Translator.MainInstance.TranslateString("This file type needs a plug-in that is not installed. Do you want to install the plug-ins now?"),
+                                       Application.ProductName, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
+                    Using form As New PluginsInstallForm()
+                        form.ShowDialog(Me)
+                    End Using
+                End If
+                Return
+            End If
+        Next
+
+        Dim page As DevExpress.XtraTab.XtraTabPage = XtraTabControl1.SelectedTabPage
+        If page Is Nothing OrElse GetViewer(page) IsNot Nothing Then page = AddEmptyPage()
+        ShowInPage(page, viewerType, filePath)
+        XtraTabControl1.SelectedTabPage = page
+        UpdateViewerCommands()
+    End Sub
+
+    Private Sub ShowInPage(ByVal page As DevExpress.XtraTab.XtraTabPage, ByVal viewerType As Type, ByVal filePath As String)
+        Dim viewer As Common.Viewer = CType(Activator.CreateInstance(viewerType), Common.Viewer)
+        viewer.Dock = DockStyle.Fill
+        Try
+            viewer.Open(filePath)
+        Catch ex As Exception
+            viewer.Dispose()
+            XtraMessageBox.Show(ex.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Return
+        End Try
+        AddHandler viewer.UndoRedoStateChanged, AddressOf Viewer_StateChanged
+        AddHandler viewer.FileNameChanged, AddressOf Viewer_StateChanged
+
+        page.Controls.Clear()
+        page.Controls.Add(viewer)
+        page.Text = Path.GetFileName(filePath)
+        CurrentOpenFilePath = filePath
+        LastOpeningViewerType = viewerType
+
+        If LicenseManager.CurrentLicense = LicenseType.Demo Then NagTimer.Start()
+    End Sub
+
+    Private Sub CloseViewer(ByVal page As DevExpress.XtraTab.XtraTabPage)
+        Dim viewer As Common.Viewer = GetViewer(page)
+        If viewer IsNot Nothing Then
+            viewer.Close()
+            viewer.Dispose()
+        End If
+        XtraTabControl1.TabPages.Remove(page)
+    End Sub
+
+    Private Sub Viewer_StateChanged(ByVal sender As Object, ByVal e As EventArgs)
+        Dim viewer As Common.Viewer = CType(sender, Common.Viewer)
+        If viewer.Parent IsNot Nothing Then viewer.Parent.Text = Path.GetFileName(viewer.OpenFilePath)
+        UpdateViewerCommands()
+    End Sub
+
+    ''' <summary>
+    ''' The commands, the status bar and the demo bar follow the viewer of the selected page.
+    ''' </summary>
+    Private Sub UpdateViewerCommands()
+        Dim viewer As Common.Viewer = SelectedViewer()
+        Dim hasViewer As Boolean = viewer IsNot Nothing
+
+        CloseBarButtonItem.Enabled = hasViewer
+        CloseBarButtonItem3.Enabled = hasViewer
+        CloseAllBarButtonItem.Enabled = XtraTabControl1.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Any(Function(page) GetViewer(page) IsNot Nothing)
+        ReloadBarButtonItem.Enabled = hasViewer
+        ReloadBarButtonItem3.Enabled = hasViewer
+        SaveBarButtonItem.Enabled = hasViewer AndAlso viewer.SupportsSave
+        SaveBarButtonItem3.Enabled = SaveBarButtonItem.Enabled
+        SaveAsBarButtonItem.Enabled = hasViewer AndAlso viewer.SupportsSaveAs
+        SaveAsBarButtonItem3.Enabled = SaveAsBarButtonItem.Enabled
+        PrintBarButtonItem.Enabled = hasViewer AndAlso viewer.SupportsPrint
+        PrintBarButtonItem3.Enabled = hasViewer AndAlso viewer.SupportsQuickPrint
+        PrintPreviewBarButtonItem.Enabled = hasViewer AndAlso viewer.SupportsPrintPreview
+        CopyBarButtonItem.Enabled = hasViewer AndAlso viewer.SupportsCopy
+        PasteBarButtonItem.Enabled = hasViewer AndAlso viewer.SupportsPaste
+        FindBarButtonItem.Enabled = hasViewer AndAlso viewer.SupportsFind
+        FindBarButtonItem3.Enabled = FindBarButtonItem.Enabled
+        FindNextBarButtonItem.Enabled = FindBarButtonItem.Enabled
+        FindBarButtonItem4.Enabled = FindBarButtonItem.Enabled
+        If Not FindBarButtonItem.Enabled Then Bar5.Visible = False
+        ZoomInBarButtonItem.Enabled = hasViewer AndAlso viewer.SupportsZoom
+        ZoomInBarButtonItem3.Enabled = ZoomInBarButtonItem.Enabled
+        ZoomOutBarButtonItem.Enabled = ZoomInBarButtonItem.Enabled
+        ZoomOutBarButtonItem3.Enabled = ZoomInBarButtonItem.Enabled
+        ResetZoomBarButtonItem.Enabled = ZoomInBarButtonItem.Enabled
+        ResetZoomBarButtonItem3.Enabled = ZoomInBarButtonItem.Enabled
+        FirstBarButtonItem3.Enabled = hasViewer AndAlso viewer.SupportsPaging
+        PreviousBarButtonItem3.Enabled = FirstBarButtonItem3.Enabled
+        NextBarButtonItem3.Enabled = FirstBarButtonItem3.Enabled
+        LastBarButtonItem3.Enabled = FirstBarButtonItem3.Enabled
+        UndoBarLargeButtonItem.Enabled = hasViewer AndAlso viewer.CanUndo
+        UndoBarLargeButtonItem3.Enabled = UndoBarLargeButtonItem.Enabled
+        UndoAllChangesBarButtonItem.Enabled = UndoBarLargeButtonItem.Enabled
+        UndoChangesBarLargeButtonItem.Enabled = UndoBarLargeButtonItem.Enabled
+        RedoBarLargeButtonItem.Enabled = hasViewer AndAlso viewer.CanRedo
+        RedoBarLargeButtonItem3.Enabled = RedoBarLargeButtonItem.Enabled
+
+        Dim statusVisibility As BarItemVisibility = If(hasViewer, BarItemVisibility.Always, BarItemVisibility.Never)
+        SizeBarStaticItem.Visibility = statusVisibility
+        DateModifiedBarStaticItem.Visibility = statusVisibility
+        FileTypeBarStaticItem.Visibility = statusVisibility
+        FileNameBarStaticItem.Visibility = statusVisibility
+        If hasViewer AndAlso File.Exists(viewer.OpenFilePath) Then
+            Dim info As New FileInfo(viewer.OpenFilePath)
+            Dim extension As String = info.Extension.TrimStart("."c).ToLowerInvariant()
+            Dim group As ExtensionsGroup = TypesManager.GetSupportedExtensionGroups().Find(Function(g) g.Extensions.ContainsKey(extension))
+            SizeBarStaticItem.Caption = String.Format("{0}: {1:N0} KB", Translator.MainInstance.TranslateString("Size"), Math.Ceiling(info.Length / 1024))
+            DateModifiedBarStaticItem.Caption = String.Format("{0}: {1}", Translator.MainInstance.TranslateString("Date Modified"), info.LastWriteTime)
+            FileTypeBarStaticItem.Caption = String.Format("{0}: {1}", Translator.MainInstance.TranslateString("File Type"), If(group Is Nothing, extension, Translator.MainInstance.TranslateString(group.Extensions(extension))))
+            FileNameBarStaticItem.Caption = String.Format("{0}: {1}", Translator.MainInstance.TranslateString("File Name"), info.Name)
+        End If
+
+        If hasViewer AndAlso Not String.IsNullOrEmpty(viewer.DemoBarText) Then
+            RegisterDemoBarButtonItem2.Caption = Translator.MainInstance.TranslateString(viewer.DemoBarText)
+        End If
+    End Sub
+
+    Private Sub XtraTabControl1_SelectedPageChanged(ByVal sender As Object, ByVal e As DevExpress.XtraTab.TabPageChangedEventArgs) Handles XtraTabControl1.SelectedPageChanged
+        UpdateViewerCommands()
+    End Sub
+
+    Private Sub XtraTabControl1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles XtraTabControl1.Click
+        UpdateViewerCommands()
+    End Sub
+
+    Private Sub XtraTabControl1_CustomHeaderButtonClick(ByVal sender As Object, ByVal e As DevExpress.XtraTab.ViewInfo.CustomHeaderButtonEventArgs) Handles XtraTabControl1.CustomHeaderButtonClick
+        XtraTabControl1.SelectedTabPage = AddEmptyPage()
+    End Sub
+
+    Private Sub DragLabel_DragEnter(ByVal sender As Object, ByVal e As DragEventArgs)
+        If e.Data.GetDataPresent(DataFormats.FileDrop) Then e.Effect = DragDropEffects.Copy
+    End Sub
+
+    Private Sub DragLabel_DragDrop(ByVal sender As Object, ByVal e As DragEventArgs)
+        For Each filePath As String In CType(e.Data.GetData(DataFormats.FileDrop), String())
+            OpenFile(filePath)
+        Next
+    End Sub
+
+    Private Sub NagTimer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles NagTimer.Tick
+        NagTimer.Stop()
+        Dim viewer As Common.Viewer = SelectedViewer()
+        If viewer IsNot Nothing AndAlso viewer.ShowTimedNagScreen AndAlso Not LicenseManager.SuppressNagScreen Then
+            Common.NagScreen.ShowMessage(Me, Translator.MainInstance.TranslateString(viewer.NagScreenTitle), Translator.MainInstance.TranslateString(viewer.NagScreenBody))
+        End If
+    End Sub
+
+#End Region
+
+#Region "Commands"
+
+    Private Sub OpenBarButtonItem_ItemClick(ByVal sender As Object, ByVal e As ItemClickEventArgs) Handles OpenBarButtonItem.ItemClick, OpenBarButtonItem3.ItemClick
+        Dim filters As New List(Of String)
+        For Each group As ExtensionsGroup In TypesManager.GetSupportedExtensionGroups()
+            filters.Add(String.Format("{0}|{1}", Translator.MainInstance.TranslateString(group.GroupName), String.Join(";", group.Extensions.Keys.Select(Function(key) "*." & key))))
+        Next
+        filters.Add(Translator.MainInstance.TranslateString("All files") & "|*.*")
+        OpenFileDialog1.Filter = String.Join("|", filters)
+        OpenFileDialog1.FilterIndex = filters.Count
+        OpenFileDialog1.Multiselect = True
+        If OpenFileDialog1.ShowDialog(Me) = DialogResult.OK Then
+            For Each filePath As String In OpenFileDialog1.FileNames
+                OpenFile(filePath)
+            Next
+        End If
+    End Sub
+
+    Private Sub NewTabBarButtonItem_ItemClick(ByVal sender As Object, ByVal e As ItemClickEventArgs) Handles NewTabBarButtonItem.ItemClick
+        XtraTabControl1.SelectedTabPage = AddEmptyPage()
+    End Sub
+
+    Private Sub CloseBarButtonItem_ItemClick(ByVal sender As Object, ByVal e As ItemClickEventArgs) Handles CloseBarButtonItem.ItemClick, CloseBarButtonItem3.ItemClick
+        CloseViewer(XtraTabControl1.SelectedTabPage)
+        If XtraTabControl1.TabPages.Count = 0 Then AddEmptyPage()
+        UpdateViewerCommands()
+    End Sub
+
+    Private Sub CloseAllBarButtonItem_ItemClick(ByVal sender As Object, ByVal e As ItemClickEventArgs) Handles CloseAllBarButtonItem.ItemClick
+        For Each page As DevExpress.XtraTab.XtraTabPage In XtraTabControl1.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().ToList()
+            If GetViewer(page) IsNot Nothing Then CloseViewer(page)
+        Next
+        If XtraTabControl1.TabPages.Count = 0 Then AddEmptyPage()
+        UpdateViewerCommands()
+    End Sub
+
+    Private Sub ReloadBarButtonItem_ItemClick(ByVal sender As Object, ByVal e As ItemClickEventArgs) Handles ReloadBarButtonItem.ItemClick, ReloadBarButtonItem3.ItemClick
+        Dim page As DevExpress.XtraTab.XtraTabPage = XtraTabControl1.SelectedTabPage
+        Dim viewer As Common.Viewer = GetViewer(page)
+        viewer.Close()
+        ShowInPage(page, viewer.GetType(), viewer.OpenFilePath)
+        viewer.Dispose()
+        UpdateViewerCommands()
+    End Sub
+
+    Private Sub QuitBarButtonItem_ItemClick(ByVal sender As Object, ByVal e As ItemClickEventArgs) Handles QuitBarButtonItem.ItemClick
+        Close()
+    End Sub
+
+    Private Sub SaveBarButtonItem_ItemClick(ByVal sender As Object, ByVal e As ItemClickEventArgs) Handles SaveBarButtonItem.ItemClick, SaveBarButtonItem3.ItemClick
+        SelectedViewer().Save()
+    End Sub
+
+    Private Sub SaveAsBarButtonItem_ItemClick(ByVal sender As Object, ByVal e As ItemClickEventArgs) Handles SaveAsBarButtonItem.ItemClick, SaveAsBarButtonItem3.ItemClick
+        SelectedViewer().SaveAs()
+    End Sub
+
+    Private Sub PrintBarButtonItem_ItemClick(ByVal sender As Object, ByVal e As ItemClickEventArgs) Handles PrintBarButtonItem.ItemClick
+        SelectedViewer().Print()
+    End Sub
+
+    Private Sub PrintBarButtonItem3_ItemClick(ByVal sender As Object, ByVal e As ItemClickEventArgs) Handles PrintBarButtonItem3.ItemClick
+        SelectedViewer().QuickPrint()
+    End Sub
+
+    Private Sub PrintPreviewBarButtonItem_ItemClick(ByVal sender As Object, ByVal e As ItemClickEventArgs) Handles PrintPreviewBarButtonItem.ItemClick
+        SelectedViewer().PrintPreview()
+    End Sub
+
+    Private Sub CopyBarButtonItem_ItemClick(ByVal sender As Object, ByVal e As ItemClickEventArgs) Handles CopyBarButtonItem.ItemClick
+        SelectedViewer().Copy()
+    End Sub
+
+    Private Sub PasteBarButtonItem_ItemClick(ByVal sender As Object, ByVal e As ItemClickEventArgs) Handles PasteBarButtonItem.ItemClick
+        SelectedViewer().Paste()
+    End Sub
+
+    ''' <summary>
+    ''' Find shows the search bar beside the viewer's own search.
+    ''' </summary>
+    Private Sub FindBarButtonItem_ItemClick(ByVal sender As Object, ByVal e As ItemClickEventArgs) Handles FindBarButtonItem.ItemClick, FindBarButtonItem3.ItemClick
+        Bar5.Visible = True
+        SelectedViewer().Find()
+    End Sub
+
+    Private Sub FindNextBarButtonItem_ItemClick(ByVal sender As Object, ByVal e As ItemClickEventArgs) Handles FindNextBarButtonItem.ItemClick, FindBarButtonItem4.ItemClick
+        SelectedViewer().FindNext()
+    End Sub
+
+    Private Sub CloseFindBarButtonItem_ItemClick(ByVal sender As Object, ByVal e As ItemClickEventArgs) Handles CloseFindBarButtonItem.ItemClick
+        Bar5.Visible = False
+    End Sub
+
+    Private Sub ZoomInBarButtonItem_ItemClick(ByVal sender As Object, ByVal e As ItemClickEventArgs) Handles ZoomInBarButtonItem.ItemClick, ZoomInBarButtonItem3.ItemClick
+        SelectedViewer().ZoomIn()
+    End Sub
+
+    Private Sub ZoomOutBarButtonItem_ItemClick(ByVal sender As Object, ByVal e As ItemClickEventArgs) Handles ZoomOutBarButtonItem.ItemClick, ZoomOutBarButtonItem3.ItemClick
+        SelectedViewer().ZoomOut()
+    End Sub
+
+    Private Sub ResetZoomBarButtonItem_ItemClick(ByVal sender As Object, ByVal e As ItemClickEventArgs) Handles ResetZoomBarButtonItem.ItemClick, ResetZoomBarButtonItem3.ItemClick
+        SelectedViewer().ZoomReset()
+    End Sub
+
+    Private Sub FirstBarButtonItem3_ItemClick(ByVal sender As Object, ByVal e As ItemClickEventArgs) Handles FirstBarButtonItem3.ItemClick
+        SelectedViewer().FirstPage()
+    End Sub
+
+    Private Sub PreviousBarButtonItem3_ItemClick(ByVal sender As Object, ByVal e As ItemClickEventArgs) Handles PreviousBarButtonItem3.ItemClick
+        SelectedViewer().PreviousPage()
+    End Sub
+
+    Private Sub NextBarButtonItem3_ItemClick(ByVal sender As Object, ByVal e As ItemClickEventArgs) Handles NextBarButtonItem3.ItemClick
+        SelectedViewer().NextPage()
+    End Sub
+
+    Private Sub LastBarButtonItem3_ItemClick(ByVal sender As Object, ByVal e As ItemClickEventArgs) Handles LastBarButtonItem3.ItemClick
+        SelectedViewer().LastPage()
+    End Sub
+
+    Private Sub UndoBarLargeButtonItem_ItemClick(ByVal sender As Object, ByVal e As ItemClickEventArgs) Handles UndoBarLargeButtonItem.ItemClick, UndoBarLargeButtonItem3.ItemClick
+        SelectedViewer().Undo()
+        UpdateViewerCommands()
+    End Sub
+
+    Private Sub RedoBarLargeButtonItem_ItemClick(ByVal sender As Object, ByVal e As ItemClickEventArgs) Handles RedoBarLargeButtonItem.ItemClick, RedoBarLargeButtonItem3.ItemClick
+        SelectedViewer().Redo()
+        UpdateViewerCommands()
+    End Sub
+
+    ''' <summary>
+    ''' Both items undo until the viewer can undo no more.
+    ''' </summary>
+    Private Sub UndoAllChangesBarButtonItem_ItemClick(ByVal sender As Object, ByVal e As ItemClickEventArgs) Handles UndoAllChangesBarButtonItem.ItemClick, UndoChangesBarLargeButtonItem.ItemClick
+        Dim viewer As Common.Viewer = SelectedViewer()
+        While viewer.CanUndo
+            viewer.Undo()
+        End While
+        UpdateViewerCommands()
+    End Sub
+
+    Private Sub CloseDemoNoticeBarButtonItem_ItemClick(ByVal sender As Object, ByVal e As ItemClickEventArgs) Handles CloseDemoNoticeBarButtonItem.ItemClick
+        Bar6.Visible = False
+    End Sub
+
+#End Region
 End Class

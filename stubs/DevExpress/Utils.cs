@@ -13,12 +13,17 @@ namespace DevExpress.Utils
 
     public class AppearanceOptions
     {
-        public bool UseForeColor { get; set; }
-        public bool UseBackColor { get; set; }
-        public bool UseFont { get; set; }
-        public bool UseTextOptions { get; set; }
-        public bool UseImage { get; set; }
-        public bool UseBorderColor { get; set; }
+        readonly AppearanceObject owner;
+        bool useForeColor, useBackColor, useFont, useTextOptions, useImage, useBorderColor;
+
+        public AppearanceOptions(AppearanceObject owner) { this.owner = owner; }
+
+        public bool UseForeColor { get => useForeColor; set { useForeColor = value; owner.RaiseChanged(); } }
+        public bool UseBackColor { get => useBackColor; set { useBackColor = value; owner.RaiseChanged(); } }
+        public bool UseFont { get => useFont; set { useFont = value; owner.RaiseChanged(); } }
+        public bool UseTextOptions { get => useTextOptions; set { useTextOptions = value; owner.RaiseChanged(); } }
+        public bool UseImage { get => useImage; set { useImage = value; owner.RaiseChanged(); } }
+        public bool UseBorderColor { get => useBorderColor; set { useBorderColor = value; owner.RaiseChanged(); } }
     }
 
     public class TextOptions
@@ -57,7 +62,7 @@ namespace DevExpress.Utils
 
         public AppearanceObject()
         {
-            Options = new AppearanceOptions();
+            Options = new AppearanceOptions(this);
             TextOptions = new TextOptions(this);
         }
 
@@ -67,12 +72,12 @@ namespace DevExpress.Utils
 
         public AppearanceOptions Options { get; }
         public TextOptions TextOptions { get; }
-        public Color ForeColor { get => foreColor; set { foreColor = value; Options.UseForeColor = true; RaiseChanged(); } }
-        public Color BackColor { get => backColor; set { backColor = value; Options.UseBackColor = true; RaiseChanged(); } }
+        public Color ForeColor { get => foreColor; set { foreColor = value; Options.UseForeColor = true; } }
+        public Color BackColor { get => backColor; set { backColor = value; Options.UseBackColor = true; } }
         public Color BackColor2 { get => backColor2; set { backColor2 = value; RaiseChanged(); } }
-        public Color BorderColor { get => borderColor; set { borderColor = value; Options.UseBorderColor = true; RaiseChanged(); } }
-        public Font Font { get => font; set { font = value; Options.UseFont = true; RaiseChanged(); } }
-        public Image Image { get => image; set { image = value; Options.UseImage = true; RaiseChanged(); } }
+        public Color BorderColor { get => borderColor; set { borderColor = value; Options.UseBorderColor = true; } }
+        public Font Font { get => font; set { font = value; Options.UseFont = true; } }
+        public Image Image { get => image; set { image = value; Options.UseImage = true; } }
         public ContentAlignment ImageAlign { get => imageAlign; set { imageAlign = value; RaiseChanged(); } }
     }
 

@@ -2,13 +2,32 @@
 using System;
 using System.Drawing;
 using System.Windows.Forms;
+using DevExpress.Utils;
 using Strings = DevExpress.XtraEditors.Controls;
 
 namespace DevExpress.XtraEditors
 {
-    public class XtraForm : Form { }
+    public class XtraForm : Form
+    {
+        public XtraForm() { Appearance.Changed += (s, e) => XtraUserControl.ApplyAppearance(this, Appearance); }
+        public AppearanceObject Appearance { get; } = new AppearanceObject();
+        public Image BackgroundImageStore { get => BackgroundImage; set => BackgroundImage = value; }
+        public ImageLayout BackgroundImageLayoutStore { get => BackgroundImageLayout; set => BackgroundImageLayout = value; }
+    }
 
-    public class XtraUserControl : UserControl { }
+    public class XtraUserControl : UserControl
+    {
+        public XtraUserControl() { Appearance.Changed += (s, e) => ApplyAppearance(this, Appearance); }
+        public AppearanceObject Appearance { get; } = new AppearanceObject();
+
+        // Shows the colours and font that the appearance says to use.
+        internal static void ApplyAppearance(Control control, AppearanceObject look)
+        {
+            if (look.Options.UseBackColor && !look.BackColor.IsEmpty) control.BackColor = look.BackColor;
+            if (look.Options.UseForeColor && !look.ForeColor.IsEmpty) control.ForeColor = look.ForeColor;
+            if (look.Options.UseFont && look.Font != null) control.Font = look.Font;
+        }
+    }
 
     // A message box whose button captions come from Localizer.Active.
     public static class XtraMessageBox
@@ -25,42 +44,54 @@ namespace DevExpress.XtraEditors
 
         public static DialogResult Show(IWin32Window owner, string text, string caption, MessageBoxButtons buttons, MessageBoxIcon icon, MessageBoxDefaultButton defaultButton)
         {
-            using (var form = new MessageForm(text, caption, buttons, icon, defaultButton))
+            using (var form = new MessageForm(text, caption, buttons, icon, defaultButton, owner != null))
                 return owner != null ? form.ShowDialog(owner) : form.ShowDialog();
         }
 
         class MessageForm : Form
         {
-            public MessageForm(string text, string caption, MessageBoxButtons buttons, MessageBoxIcon icon, MessageBoxDefaultButton defaultButton)
+            // Laid out by hand: icon, then the text, then the buttons on the right below them.
+            public MessageForm(string text, string caption, MessageBoxButtons buttons, MessageBoxIcon icon, MessageBoxDefaultButton defaultButton, bool hasOwner)
             {
                 Text = caption ?? "";
                 FormBorderStyle = FormBorderStyle.FixedDialog;
                 MinimizeBox = MaximizeBox = false;
                 ShowInTaskbar = false;
-                StartPosition = FormStartPosition.CenterParent;
-                AutoSize = true;
-                AutoSizeMode = AutoSizeMode.GrowAndShrink;
-                Padding = new Padding(12);
+                StartPosition = hasOwner ? FormStartPosition.CenterParent : FormStartPosition.CenterScreen;
 
-                var layout = new TableLayoutPanel { AutoSize = true, ColumnCount = 2, RowCount = 2, Dock = DockStyle.Fill };
+                int left = 12, bottom = 12;
                 Icon iconImage = IconOf(icon);
                 if (iconImage != null)
-                    layout.Controls.Add(new PictureBox { Image = iconImage.ToBitmap(), SizeMode = PictureBoxSizeMode.AutoSize, Margin = new Padding(0, 0, 12, 0) }, 0, 0);
-                layout.Controls.Add(new Label { Text = text ?? "", AutoSize = true, MaximumSize = new Size(520, 0), Margin = new Padding(0, 4, 0, 16) }, 1, 0);
-
-                var row = new FlowLayoutPanel { AutoSize = true, FlowDirection = FlowDirection.RightToLeft, Dock = DockStyle.Fill, WrapContents = false };
-                var results = ResultsOf(buttons);
-                Button defaultControl = null;
-                for (int i = results.Length - 1; i >= 0; i--)
                 {
-                    var button = new Button { Text = CaptionOf(results[i]), DialogResult = results[i], AutoSize = true, MinimumSize = new Size(75, 23) };
-                    row.Controls.Add(button);
-                    if (i == Math.Min((int)defaultButton / 0x100, results.Length - 1)) defaultControl = button;
-                    if (results[i] == DialogResult.Cancel || results.Length == 1) CancelButton = button;
+                    Controls.Add(new PictureBox { Image = iconImage.ToBitmap(), SizeMode = PictureBoxSizeMode.AutoSize, Location = new Point(12, 12) });
+                    left = 12 + iconImage.Width + 12;
+                    bottom = 12 + iconImage.Height;
                 }
-                layout.Controls.Add(row, 0, 1);
-                layout.SetColumnSpan(row, 2);
-                Controls.Add(layout);
+                Size textSize = TextRenderer.MeasureText(text ?? "", Font, new Size(520, 0), TextFormatFlags.WordBreak);
+                var label = new Label { Text = text ?? "", AutoSize = false, Location = new Point(left, 16), Size = new Size(textSize.Width + 4, textSize.Height + 2) };
+                Controls.Add(label);
+                bottom = Math.Max(bottom, label.Bottom) + 16;
+
+                var results = ResultsOf(buttons);
+                var row = new Button[results.Length];
+                int rowWidth = 0;
+                for (int i = 0; i < results.Length; i++)
+                {
+                    row[i] = new Button { Text = CaptionOf(results[i]), DialogResult = results[i] };
+                    row[i].Size = new Size(Math.Max(75, TextRenderer.MeasureText(row[i].Text, Font).Width + 20), 25);
+                    rowWidth += row[i].Width + (i > 0 ? 6 : 0);
+                }
+                int width = Math.Max(label.Right + 12, rowWidth + 24);
+                int x = width - 12 - rowWidth;
+                for (int i = 0; i < row.Length; i++)
+                {
+                    row[i].Location = new Point(x, bottom);
+                    x += row[i].Width + 6;
+                    Controls.Add(row[i]);
+                    if (results[i] == DialogResult.Cancel || results.Length == 1) CancelButton = row[i];
+                }
+                ClientSize = new Size(width, bottom + 25 + 12);
+                var defaultControl = row[Math.Min((int)defaultButton / 0x100, row.Length - 1)];
                 AcceptButton = defaultControl;
                 ActiveControl = defaultControl;
             }

@@ -9,6 +9,7 @@ using DevExpress.Utils;
 using DevExpress.XtraEditors;
 using DevExpress.XtraEditors.Controls;
 using DevExpress.XtraTab.Buttons;
+using DevExpress.XtraTab.ViewInfo;
 
 namespace DevExpress.XtraTab
 {
@@ -35,13 +36,6 @@ namespace DevExpress.XtraTab
 
     public delegate void TabPageChangedEventHandler(object sender, TabPageChangedEventArgs e);
     public delegate void TabPageChangingEventHandler(object sender, TabPageChangingEventArgs e);
-
-    public class ClosePageButtonEventArgs : EventArgs
-    {
-        public ClosePageButtonEventArgs(XtraTabPage prevPage, XtraTabPage page) { PrevPage = prevPage; Page = page; }
-        public XtraTabPage PrevPage { get; }
-        public XtraTabPage Page { get; }
-    }
 
     public class XtraTabPage : Panel
     {
@@ -230,7 +224,7 @@ namespace DevExpress.XtraTab
             foreach (var page in TabPages)
             {
                 var p = page;
-                var tab = new ToolStripButton(p.Text, p.Image) { Checked = p == selected, ToolTipText = p.Tooltip, AutoToolTip = false };
+                var tab = new DevExpress.XtraBars.ButtonView { Text = p.Text, Image = p.Image, Checked = p == selected, ToolTipText = p.Tooltip, AutoToolTip = false };
                 tab.DisplayStyle = p.Image != null ? ToolStripItemDisplayStyle.ImageAndText : ToolStripItemDisplayStyle.Text;
                 tab.Click += (s, e) => { Select(p); OnClick(EventArgs.Empty); };
                 header.Items.Add(tab);
@@ -251,8 +245,10 @@ namespace DevExpress.XtraTab
             {
                 var button = CustomHeaderButtons[i];
                 if (!button.Visible) continue;
-                var item = new ToolStripButton(button.Caption, button.Image)
+                var item = new DevExpress.XtraBars.ButtonView
                 {
+                    Text = button.Caption,
+                    Image = button.Image,
                     Alignment = ToolStripItemAlignment.Right,
                     Enabled = button.Enabled,
                     ToolTipText = string.IsNullOrEmpty(button.ToolTip) ? button.Caption : button.ToolTip,
@@ -265,6 +261,8 @@ namespace DevExpress.XtraTab
                 header.Items.Add(item);
             }
             header.ResumeLayout();
+            // Right-aligned items are placed by their previous width, so a second pass settles them.
+            header.PerformLayout();
             PerformLayout();
         }
 
@@ -342,6 +340,16 @@ namespace DevExpress.XtraTab.Buttons
         public void Remove(CustomHeaderButton button) { buttons.Remove(button); owner.RefreshHeader(); }
         public IEnumerator<CustomHeaderButton> GetEnumerator() => buttons.GetEnumerator();
         IEnumerator IEnumerable.GetEnumerator() => buttons.GetEnumerator();
+    }
+}
+
+namespace DevExpress.XtraTab.ViewInfo
+{
+    public class ClosePageButtonEventArgs : EventArgs
+    {
+        public ClosePageButtonEventArgs(XtraTabPage prevPage, XtraTabPage page) { PrevPage = prevPage; Page = page; }
+        public XtraTabPage PrevPage { get; }
+        public XtraTabPage Page { get; }
     }
 
     public class CustomHeaderButtonEventArgs : EventArgs

@@ -3,6 +3,7 @@
 using System;
 using System.Drawing;
 using System.Drawing.Printing;
+using System.Globalization;
 using System.IO;
 using System.Text;
 using System.Windows.Forms;
@@ -138,7 +139,7 @@ namespace ICSharpCode.TextEditor
 
 		/// <summary>
 		/// A byte order mark names the encoding; without one the text is UTF-8 when it decodes as
-		/// such, else it is in the system's default code page.
+		/// such, else it is in the ANSI code page of the current culture.
 		/// </summary>
 		static string Decode(byte[] bytes, bool autodetectEncoding, out Encoding encoding)
 		{
@@ -161,7 +162,7 @@ namespace ICSharpCode.TextEditor
 					try {
 						return new UTF8Encoding(false, true).GetString(bytes);
 					} catch (DecoderFallbackException) {
-						encoding = Encoding.Default;
+						encoding = Encoding.GetEncoding(CultureInfo.CurrentCulture.TextInfo.ANSICodePage);
 					}
 				}
 			}

@@ -1,4 +1,5 @@
 using System;
+using System.Collections.Generic;
 using System.IO;
 using System.Linq;
 using System.Text;
@@ -6,6 +7,10 @@ using System.Windows.Forms;
 using RaltaTec.Common;
 using RaltaTec.Views.Code;
 using Xunit;
+
+// Tests that answer modal dialogs look through Application.OpenForms, which every thread shares, so
+// the test classes run one after another.
+[assembly: CollectionBehavior(DisableTestParallelization = true)]
 
 namespace RaltaTec.Tests
 {
@@ -91,6 +96,56 @@ namespace RaltaTec.Tests
 				for (int i = 0; i < 40; i++) view.ZoomOut();
 
 				Assert.Equal(1f, view.textEditorControl1.Font.Size);
+			}
+		}
+
+		[Fact]
+		public void SaveAsSavesUnderTheChosenNameAndRaisesFileNameChanged()
+		{
+			using (CodeView view = OpenView("Main.cs", Code))
+			{
+				string target = Path.Combine(Path.GetDirectoryName(view.OpenFilePath), "Copy.cs");
+				string changedTo = null;
+				view.FileNameChanged += (s, e) => changedTo = view.OpenFilePath;
+
+				AnswerSaveDialog("Main", target);
+				view.SaveAs();
+
+				Assert.Equal(target, changedTo);
+				Assert.True(File.Exists(target));
+			}
+		}
+
+		// The save dialog runs a modal loop; a timer inside it types the path over the offered name
+		// and presses Save, or closes a dialog that offers another name.
+		static void AnswerSaveDialog(string offeredName, string path)
+		{
+			var timer = new Timer { Interval = 200 };
+			timer.Tick += (s, e) =>
+			{
+				foreach (Form form in Application.OpenForms.Cast<Form>().ToArray())
+				{
+					timer.Dispose();
+					var controls = AllControls(form).ToList();
+					ComboBox name = controls.OfType<ComboBox>().FirstOrDefault(c => c.Text == offeredName);
+					if (name == null)
+					{
+						form.Close();
+						continue;
+					}
+					name.Text = path;
+					controls.OfType<Button>().First(b => b.Text == "Save").PerformClick();
+				}
+			};
+			timer.Start();
+		}
+
+		static IEnumerable<Control> AllControls(Control parent)
+		{
+			foreach (Control child in parent.Controls)
+			{
+				yield return child;
+				foreach (Control grandChild in AllControls(child)) yield return grandChild;
 			}
 		}
 
