@@ -7,6 +7,7 @@ using System.Drawing;
 using System.Linq;
 using System.Windows.Forms;
 using DevExpress.Utils;
+using DevExpress.XtraEditors;
 using DevExpress.XtraEditors.Repository;
 
 namespace DevExpress.XtraBars
@@ -293,10 +294,11 @@ namespace DevExpress.XtraBars
         public BarLargeButtonItem(BarManager manager, string caption) : base(manager, caption) { }
     }
 
-    // The text box of an edit item, at the item's width (Mono measures tool strip text boxes as zero wide).
-    internal class EditView : ToolStripTextBox
+    // The editor of an edit item, at the item's width (Mono measures hosted controls as zero wide).
+    internal class EditView : ToolStripControlHost
     {
-        public EditView() { AutoSize = false; }
+        public EditView(BaseEdit editor) : base(editor) { AutoSize = false; }
+        public BaseEdit Editor => (BaseEdit)Control;
         public override Size GetPreferredSize(Size constrainingSize) => new Size(Width, Math.Max(Height, 22));
     }
 
@@ -324,35 +326,51 @@ namespace DevExpress.XtraBars
         }
     }
 
+    // An editor made from Edit (a text box for RepositoryItemTextEdit) shown in the bar.
     public class BarEditItem : BarItem
     {
         object editValue;
         int width = 100;
+        RepositoryItem edit;
 
         public event EventHandler EditValueChanged;
 
-        public RepositoryItem Edit { get; set; }
         public int Width { get => width; set { width = value; Refresh(); } }
 
-        // The value is the text of the shown text box.
-        public object EditValue
+        public RepositoryItem Edit
         {
-            get => editValue;
+            get => edit;
             set
             {
-                if (Equals(editValue, value)) return;
+                edit = value;
+                foreach (var link in LinkList.ToArray()) { (link.Owner as Bar)?.Rebuild(); (link.Owner as BarSubItem)?.RefreshMenus(); }
+            }
+        }
+
+        // The value shown by the editors (for a text edit, the text in its text box).
+        public object EditValue
+        {
+            get
+            {
+                var shown = LinkList.SelectMany(l => l.Views).OfType<EditView>().FirstOrDefault();
+                return shown != null ? shown.Editor.EditValue : editValue;
+            }
+            set
+            {
+                bool changed = !Equals(editValue, value);
                 editValue = value;
-                foreach (var view in LinkList.SelectMany(l => l.Views).OfType<ToolStripTextBox>())
-                    if (view.Text != (value?.ToString() ?? "")) view.Text = value?.ToString() ?? "";
-                EditValueChanged?.Invoke(this, EventArgs.Empty);
+                foreach (var view in LinkList.SelectMany(l => l.Views).OfType<EditView>())
+                    if (!Equals(view.Editor.EditValue, value)) view.Editor.EditValue = value;
+                if (changed) EditValueChanged?.Invoke(this, EventArgs.Empty);
             }
         }
 
         internal override ToolStripItem CreateView(StripKind kind)
         {
-            var box = new EditView { Text = editValue?.ToString() ?? "" };
-            box.TextChanged += (s, e) => { if (!Equals(editValue?.ToString() ?? "", box.Text)) EditValue = box.Text; };
-            return box;
+            BaseEdit editor = edit != null ? edit.CreateEditor() : new TextEdit();
+            editor.EditValue = editValue;
+            editor.EditValueChanged += (s, e) => EditValue = editor.EditValue;
+            return new EditView(editor);
         }
 
         internal override void Apply(ToolStripItem view, BarItemLink link)

@@ -1,0 +1,147 @@
+Imports System.Reflection
+Imports System.Threading
+Imports DevExpress.XtraBars
+Imports RaltaTec.Licensing
+Imports RaltaTec.Localization
+
+' Tests that answer modal dialogs look through Application.OpenForms, which every thread shares,
+' and the settings file is shared too, so the test classes run one after another.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' The main window as the program shows it without a key: demo licence, code viewer found in the
+''' program folder.
+''' </summary>
+Public Class MainFormTests
+    Implements IDisposable
+
+    Private ReadOnly form As New MainForm()
+    Private ReadOnly folder As String = Path.Combine(Path.GetTempPath(), "raltatec-main-" & Guid.NewGuid().ToString("N"))
+
+    Public Sub New()
+        Directory.CreateDirectory(folder)
+        Translator.LanguageFolderPath = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Langs")
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        form.Dispose()
+    End Sub
+
+    Private Function Member(Of T)(ByVal name As String) As T
+        Return CType(GetType(MainForm).GetField("_" & name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(form), T)
+    End Function
+
+    Private Sub Click(ByVal itemName As String)
+        Member(Of BarItem)(itemName).PerformClick()
+        Application.DoEvents()
+    End Sub
+
+    Private Sub OpenFile(ByVal name As String, ByVal text As String)
+        Dim filePath As String = Path.Combine(folder, name)
+        File.WriteAllText(filePath, text)
+        GetType(MainForm).GetMethod("OpenFile", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, New Object() {filePath})
+        Application.DoEvents()
+    End Sub
+
+    Private ReadOnly Property Tabs As DevExpress.XtraTab.XtraTabControl
+        Get
+            Return Member(Of DevExpress.XtraTab.XtraTabControl)("XtraTabControl1")
+        End Get
+    End Property
+
+    Private ReadOnly Property Editor As ICSharpCode.TextEditor.TextEditorControl
+        Get
+            Return Tabs.SelectedTabPage.Controls.OfType(Of Views.Code.CodeView)().Single().textEditorControl1
+        End Get
+    End Property
+
+    <Fact>
+    Public Sub StartsInTheChosenLanguageWithTheDemoBar()
+        Dim english As Translator = Translator.MainInstance
+        Translator.MainInstance = New Translator()
+        Try
+            Translator.MainInstance.Load(Path.Combine(Translator.LanguageFolderPath, "de.xml"))
+            form.Show()
+
+            Assert.Equal(LicenseType.Demo, LicenseManager.CurrentLicense)
+            Assert.Equal("&Datei", Member(Of BarSubItem)("FileBarSubItem").Caption)
+            Assert.Equal("Neu", Tabs.TabPages(0).Text)
+            Assert.StartsWith("Sie verwenden die DEMO-Version", Member(Of BarButtonItem)("RegisterDemoBarButtonItem2").Caption)
+            Assert.True(Member(Of Bar)("Bar6").Visible)
+        Finally
+            Translator.MainInstance = english
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub OpensCodeFilesIntoTabsWithTheStatusBar()
+        form.Show()
+        OpenFile("Main.cs", New String("x"c, 500))
+        OpenFile("script.py", "print('hello')")
+
+        Assert.Equal({"Main.cs", "script.py"}, Tabs.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Select(Function(page) page.Text).ToArray())
+        Assert.Equal("File Name: script.py", Member(Of BarStaticItem)("FileNameBarStaticItem").Caption)
+        Assert.Equal("File Type: Python Code", Member(Of BarStaticItem)("FileTypeBarStaticItem").Caption)
+        Assert.Equal(New Views.Code.CodeView().DemoBarText, Member(Of BarButtonItem)("RegisterDemoBarButtonItem2").Caption)
+
+        Tabs.SelectedTabPageIndex = 0
+        Application.DoEvents()
+        Assert.Equal(200, Editor.Document.TextContent.Length)
+        Assert.True(Editor.IsReadOnly)
+        Assert.Equal("File Name: Main.cs", Member(Of BarStaticItem)("FileNameBarStaticItem").Caption)
+    End Sub
+
+    <Fact>
+    Public Sub CommandsGoToTheSelectedViewer()
+        form.Show()
+        Assert.False(Member(Of BarItem)("ZoomInBarButtonItem").Enabled)
+        OpenFile("Main.cs", "class Main { }")
+        Dim size As Single = Editor.Font.Size
+
+        Click("ZoomInBarButtonItem3")
+        Assert.Equal(size + 1, Editor.Font.Size)
+        Click("ZoomOutBarButtonItem")
+        Click("ZoomOutBarButtonItem")
+        Assert.Equal(size - 1, Editor.Font.Size)
+        Click("ResetZoomBarButtonItem")
+        Assert.Equal(size, Editor.Font.Size)
+
+        Dim before As ICSharpCode.TextEditor.TextEditorControl = Editor
+        Click("ReloadBarButtonItem")
+        Assert.NotSame(before, Editor)
+        Assert.Equal("class Main { }", Editor.Document.TextContent)
+        Assert.Equal(1, Tabs.TabPages.Count)
+
+        Click("NewTabBarButtonItem")
+        Assert.Equal(2, Tabs.TabPages.Count)
+        OpenFile("script.py", "print('hello')")
+        Assert.Equal(2, Tabs.TabPages.Count)
+
+        Click("CloseBarButtonItem3")
+        Assert.Equal({"Main.cs"}, Tabs.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Select(Function(page) page.Text).ToArray())
+        Click("CloseAllBarButtonItem")
+        Assert.Equal(1, Tabs.TabPages.Count)
+        Assert.Empty(Tabs.TabPages(0).Controls.OfType(Of Common.Viewer)())
+        Assert.False(Member(Of BarItem)("CloseBarButtonItem").Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub FileWithoutViewerGivesAMessage()
+        form.Show()
+        Dim shown As Boolean = False
+        Using timer As New System.Windows.Forms.Timer With {.Interval = 200}
+            AddHandler timer.Tick, Sub()
+                                       For Each dialog As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f IsNot form).ToArray()
+                                           shown = True
+                                           dialog.Close()
+                                       Next
+                                   End Sub
+            timer.Start()
+            OpenFile("data.xyz", "x")
+        End Using
+
+        Assert.True(shown)
+        Assert.Empty(Tabs.TabPages(0).Controls.OfType(Of Common.Viewer)())
+    End Sub
+
+End Class
