@@ -108,8 +108,6 @@ namespace DevExpress.Utils
     {
         public ToolTipController() { }
         public ToolTipController(IContainer container) { container?.Add(this); }
-        public bool Active { get; set; } = true;
-        public int InitialDelay { get; set; } = 500;
     }
 }
 

@@ -38,13 +38,10 @@ namespace DevExpress.XtraBars
 
     public delegate void HighlightedLinkChangedEventHandler(object sender, HighlightedLinkChangedEventArgs e);
 
-    // Appearance per item state; only Normal is shown.
+    // The appearance of an item or bar in its normal state.
     public class StateAppearances
     {
         public AppearanceObject Normal { get; } = new AppearanceObject();
-        public AppearanceObject Hovered { get; } = new AppearanceObject();
-        public AppearanceObject Pressed { get; } = new AppearanceObject();
-        public AppearanceObject Disabled { get; } = new AppearanceObject();
     }
 
     public class LinkPersistInfo
@@ -80,7 +77,6 @@ namespace DevExpress.XtraBars
 
         internal object Owner { get; }
         public BarItem Item { get; }
-        public string Caption => Item.Caption;
         public bool BeginGroup { get => beginGroup; set { beginGroup = value; (Owner as Bar)?.Rebuild(); (Owner as BarSubItem)?.RefreshMenus(); } }
 
         public Bar Bar
@@ -174,12 +170,9 @@ namespace DevExpress.XtraBars
         public BarManager Manager { get; internal set; }
         public int Id { get; set; }
         public string Name { get; set; } = "";
-        public object Tag { get; set; }
         public IList<BarItemLink> Links => LinkList.AsReadOnly();
         public StateAppearances ItemAppearance { get; } = new StateAppearances();
         public AppearanceObject Appearance => ItemAppearance.Normal;
-        public int ImageIndex { get; set; } = -1;
-        public int LargeImageIndex { get; set; } = -1;
 
         public string Caption { get => caption; set { caption = value ?? ""; Refresh(); } }
         public bool Enabled { get => enabled; set { enabled = value; Refresh(); } }
@@ -253,7 +246,6 @@ namespace DevExpress.XtraBars
         public event ItemClickEventHandler DownChanged;
 
         public int GroupIndex { get; set; }
-        public bool AllowAllUp { get; set; }
         public BarButtonStyle ButtonStyle { get => buttonStyle; set { buttonStyle = value; Refresh(); } }
         bool IsCheck => buttonStyle == BarButtonStyle.Check || buttonStyle == BarButtonStyle.CheckDropDown;
 
@@ -275,7 +267,7 @@ namespace DevExpress.XtraBars
 
         internal override void Clicked(BarItemLink link)
         {
-            if (IsCheck) Down = GroupIndex != 0 && !AllowAllUp ? true : !Down;
+            if (IsCheck) Down = GroupIndex != 0 || !Down;
             base.Clicked(link);
         }
 
@@ -288,11 +280,7 @@ namespace DevExpress.XtraBars
         }
     }
 
-    public class BarLargeButtonItem : BarButtonItem
-    {
-        public BarLargeButtonItem() { }
-        public BarLargeButtonItem(BarManager manager, string caption) : base(manager, caption) { }
-    }
+    public class BarLargeButtonItem : BarButtonItem { }
 
     // The editor of an edit item, at the item's width (Mono measures hosted controls as zero wide).
     internal class EditView : ToolStripControlHost
@@ -394,12 +382,6 @@ namespace DevExpress.XtraBars
             LinksPersistInfo = new LinksInfo(ItemLinks);
         }
 
-        public BarSubItem(BarManager manager, string caption) : this()
-        {
-            Caption = caption;
-            manager?.Items.Add(this);
-        }
-
         public BarItemLinkCollection ItemLinks { get; }
         public LinksInfo LinksPersistInfo { get; }
 
@@ -460,13 +442,6 @@ namespace DevExpress.XtraBars
             ItemLinks = new BarItemLinkCollection(this, Rebuild);
             LinksPersistInfo = new LinksInfo(ItemLinks);
             BarAppearance.Normal.Changed += (s, e) => ApplyLook();
-        }
-
-        public Bar(BarManager manager, string name) : this()
-        {
-            BarName = name;
-            Text = name;
-            manager?.Bars.Add(this);
         }
 
         public BarManager Manager { get; internal set; }
@@ -619,7 +594,6 @@ namespace DevExpress.XtraBars
 
         public int Count => bars.Count;
         public Bar this[int index] => bars[index];
-        public Bar this[string name] => bars.FirstOrDefault(b => b.BarName == name);
         public void Add(Bar bar) { bars.Add(bar); bar.Manager = manager; manager.BarAdded(bar); }
         public void AddRange(Bar[] range) { foreach (var bar in range) Add(bar); }
         public IEnumerator<Bar> GetEnumerator() => bars.GetEnumerator();

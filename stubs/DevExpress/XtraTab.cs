@@ -28,14 +28,7 @@ namespace DevExpress.XtraTab
         public XtraTabPage Page { get; }
     }
 
-    public class TabPageChangingEventArgs : TabPageChangedEventArgs
-    {
-        public TabPageChangingEventArgs(XtraTabPage prevPage, XtraTabPage page) : base(prevPage, page) { }
-        public bool Cancel { get; set; }
-    }
-
     public delegate void TabPageChangedEventHandler(object sender, TabPageChangedEventArgs e);
-    public delegate void TabPageChangingEventHandler(object sender, TabPageChangingEventArgs e);
 
     public class XtraTabPage : Panel
     {
@@ -44,11 +37,9 @@ namespace DevExpress.XtraTab
 
         public XtraTabPage() { }
 
-        [Browsable(true)]
         public override string Text { get => base.Text; set { base.Text = value; TabControl?.RefreshHeader(); } }
         public string Tooltip { get => tooltip; set { tooltip = value ?? ""; TabControl?.RefreshHeader(); } }
         public Image Image { get => image; set { image = value; TabControl?.RefreshHeader(); } }
-        public DefaultBoolean ShowCloseButton { get; set; } = DefaultBoolean.Default;
         public XtraTabControl TabControl { get; internal set; }
     }
 
@@ -64,7 +55,6 @@ namespace DevExpress.XtraTab
         public int IndexOf(XtraTabPage page) => pages.IndexOf(page);
         public bool Contains(XtraTabPage page) => pages.Contains(page);
 
-        public XtraTabPage Add(string text) { var page = new XtraTabPage { Text = text }; Add(page); return page; }
         public void Add(XtraTabPage page) => Insert(pages.Count, page);
         public void AddRange(XtraTabPage[] range) { foreach (var page in range) Add(page); }
 
@@ -88,8 +78,6 @@ namespace DevExpress.XtraTab
             owner.PageRemoved(page, index);
         }
 
-        public void Clear() { while (pages.Count > 0) RemoveAt(pages.Count - 1); }
-
         public IEnumerator<XtraTabPage> GetEnumerator() => pages.GetEnumerator();
         IEnumerator IEnumerable.GetEnumerator() => pages.GetEnumerator();
     }
@@ -110,7 +98,6 @@ namespace DevExpress.XtraTab
         }
 
         public event TabPageChangedEventHandler SelectedPageChanged;
-        public event TabPageChangingEventHandler SelectedPageChanging;
         public event EventHandler CloseButtonClick;
         public event CustomHeaderButtonEventHandler CustomHeaderButtonClick;
 
@@ -158,9 +145,6 @@ namespace DevExpress.XtraTab
         {
             if (page == selected) return;
             var prev = selected;
-            var changing = new TabPageChangingEventArgs(prev, page);
-            if (initializing == 0) SelectedPageChanging?.Invoke(this, changing);
-            if (changing.Cancel) return;
             selected = page;
             foreach (var p in TabPages) p.Visible = p == page;
             RefreshHeader();
@@ -200,7 +184,6 @@ namespace DevExpress.XtraTab
 
         bool ShowsPageClose(XtraTabPage page)
         {
-            if (page.ShowCloseButton == DefaultBoolean.False) return false;
             switch (closeMode)
             {
                 case ClosePageButtonShowMode.InAllTabPageHeaders:
@@ -302,10 +285,6 @@ namespace DevExpress.XtraTab.Buttons
 {
     public class CustomHeaderButton
     {
-        public CustomHeaderButton() { }
-
-        public CustomHeaderButton(ButtonPredefines kind) { Kind = kind; }
-
         public CustomHeaderButton(ButtonPredefines kind, string caption, int width, bool enabled, bool visible, ImageLocation imageLocation,
             Image image, AppearanceObject appearance, string toolTip, object tag, SuperToolTip superTip, bool enableImageTransparency)
         {
@@ -337,7 +316,6 @@ namespace DevExpress.XtraTab.Buttons
         public CustomHeaderButton this[int index] => buttons[index];
         public void Add(CustomHeaderButton button) { buttons.Add(button); owner.RefreshHeader(); }
         public void AddRange(CustomHeaderButton[] range) { buttons.AddRange(range); owner.RefreshHeader(); }
-        public void Remove(CustomHeaderButton button) { buttons.Remove(button); owner.RefreshHeader(); }
         public IEnumerator<CustomHeaderButton> GetEnumerator() => buttons.GetEnumerator();
         IEnumerator IEnumerable.GetEnumerator() => buttons.GetEnumerator();
     }

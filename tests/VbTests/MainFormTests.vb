@@ -125,23 +125,39 @@ Public Class MainFormTests
         Assert.False(Member(Of BarItem)("CloseBarButtonItem").Enabled)
     End Sub
 
-    <Fact>
-    Public Sub FileWithoutViewerGivesAMessage()
-        form.Show()
-        Dim shown As Boolean = False
+    ''' <summary>
+    ''' Runs the action while a timer inside the modal loop closes every dialog it opens, and
+    ''' returns the dialogs that were shown.
+    ''' </summary>
+    Private Function CloseDialogs(ByVal action As Action) As List(Of Form)
+        Dim shown As New List(Of Form)
         Using timer As New System.Windows.Forms.Timer With {.Interval = 200}
             AddHandler timer.Tick, Sub()
                                        For Each dialog As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f IsNot form).ToArray()
-                                           shown = True
+                                           shown.Add(dialog)
                                            dialog.Close()
                                        Next
                                    End Sub
             timer.Start()
-            OpenFile("data.xyz", "x")
+            action()
         End Using
+        Return shown
+    End Function
 
-        Assert.True(shown)
+    <Fact>
+    Public Sub FileWithoutViewerGivesAMessage()
+        form.Show()
+
+        Assert.NotEmpty(CloseDialogs(Sub() OpenFile("data.xyz", "x")))
         Assert.Empty(Tabs.TabPages(0).Controls.OfType(Of Common.Viewer)())
+    End Sub
+
+    <Fact>
+    Public Sub PrintPreviewShowsTheViewersPages()
+        form.Show()
+        OpenFile("Main.cs", "class Main { }")
+
+        Assert.NotEmpty(CloseDialogs(Sub() Click("PrintPreviewBarButtonItem")).OfType(Of PrintPreviewDialog)())
     End Sub
 
 End Class
