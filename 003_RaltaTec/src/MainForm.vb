@@ -288,6 +288,15 @@ Partial Public Class MainForm
         XtraTabControl1.TabPages.Remove(page)
     End Sub
 
+    ''' <summary>
+    ''' Closes the page and its viewer; the last page closed leaves an empty one.
+    ''' </summary>
+    Private Sub ClosePage(ByVal page As DevExpress.XtraTab.XtraTabPage)
+        CloseViewer(page)
+        If XtraTabControl1.TabPages.Count = 0 Then AddEmptyPage()
+        UpdateViewerCommands()
+    End Sub
+
     Private Sub Viewer_StateChanged(ByVal sender As Object, ByVal e As EventArgs)
         Dim viewer As Common.Viewer = CType(sender, Common.Viewer)
         If viewer.Parent IsNot Nothing Then viewer.Parent.Text = Path.GetFileName(viewer.OpenFilePath)
@@ -369,6 +378,10 @@ Partial Public Class MainForm
         XtraTabControl1.SelectedTabPage = AddEmptyPage()
     End Sub
 
+    Private Sub XtraTabControl1_CloseButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles XtraTabControl1.CloseButtonClick
+        ClosePage(CType(e, DevExpress.XtraTab.ViewInfo.ClosePageButtonEventArgs).Page)
+    End Sub
+
     Private Sub DragLabel_DragEnter(ByVal sender As Object, ByVal e As DragEventArgs)
         If e.Data.GetDataPresent(DataFormats.FileDrop) Then e.Effect = DragDropEffects.Copy
     End Sub
@@ -412,9 +425,7 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub CloseBarButtonItem_ItemClick(ByVal sender As Object, ByVal e As ItemClickEventArgs) Handles CloseBarButtonItem.ItemClick, CloseBarButtonItem3.ItemClick
-        CloseViewer(XtraTabControl1.SelectedTabPage)
-        If XtraTabControl1.TabPages.Count = 0 Then AddEmptyPage()
-        UpdateViewerCommands()
+        ClosePage(XtraTabControl1.SelectedTabPage)
     End Sub
 
     Private Sub CloseAllBarButtonItem_ItemClick(ByVal sender As Object, ByVal e As ItemClickEventArgs) Handles CloseAllBarButtonItem.ItemClick
