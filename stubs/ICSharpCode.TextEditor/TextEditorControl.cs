@@ -32,6 +32,7 @@ namespace ICSharpCode.TextEditor
 				HideSelection = false,
 				MaxLength = 0,
 				BackColor = SystemColors.Window,
+				Font = new Font(FontFamily.GenericMonospace, 10f),
 				Dock = DockStyle.Fill
 			};
 			Controls.Add(surface);
@@ -47,8 +48,6 @@ namespace ICSharpCode.TextEditor
 			PrintDocument = new PrintDocument();
 			PrintDocument.BeginPrint += OnBeginPrint;
 			PrintDocument.PrintPage += OnPrintPage;
-
-			Font = new Font(FontFamily.GenericMonospace, 10f);
 		}
 
 		public DefaultDocument Document { get; }
@@ -70,11 +69,14 @@ namespace ICSharpCode.TextEditor
 			}
 		}
 
+		// The font belongs to the editing surface alone: a font change on the control itself would
+		// make Windows Forms scale the control. Mono's text box takes a one-line height with a new
+		// font, so the layout fills the control again.
 		public override Font Font {
-			get { return base.Font; }
+			get { return surface.Font; }
 			set {
-				base.Font = value;
 				surface.Font = value;
+				PerformLayout();
 			}
 		}
 
