@@ -4,7 +4,9 @@ set -eu
 cd "$(dirname "$0")"
 dotnet build RaltaTec.slnx -nologo -v q
 export MONO_IOMAP=all
-runner="${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
+# The runner sits beside the tests, so that the program folder the forms look for is bin/tests.
+cp "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/2.9.3/tools/net48/* bin/tests/
+runner=bin/tests/xunit.console.exe
 # Each test assembly runs in a process of its own: Mono's WinForms keeps one application domain.
 status=0
 : > bin/tests/results.txt

@@ -36,10 +36,21 @@ Public Class MainFormTests
         Application.DoEvents()
     End Sub
 
-    Private Sub OpenFile(ByVal name As String, ByVal text As String)
+    Private Function WriteFile(ByVal name As String, ByVal text As String) As String
         Dim filePath As String = Path.Combine(folder, name)
         File.WriteAllText(filePath, text)
-        GetType(MainForm).GetMethod("OpenFile", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, New Object() {filePath})
+        Return filePath
+    End Function
+
+    Private Sub OpenFile(ByVal name As String, ByVal text As String)
+        GetType(MainForm).GetMethod("OpenFile", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, New Object() {WriteFile(name, text)})
+        Application.DoEvents()
+    End Sub
+
+    Private Sub DropFile(ByVal name As String, ByVal text As String)
+        Dim data As New DataObject(DataFormats.FileDrop, New String() {WriteFile(name, text)})
+        Dim drop As New DragEventArgs(data, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)
+        GetType(MainForm).GetMethod("DragLabel_DragDrop", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, New Object() {Tabs.SelectedTabPage.Controls(0), drop})
         Application.DoEvents()
     End Sub
 
@@ -76,7 +87,7 @@ Public Class MainFormTests
     <Fact>
     Public Sub OpensCodeFilesIntoTabsWithTheStatusBar()
         form.Show()
-        OpenFile("Main.cs", New String("x"c, 500))
+        DropFile("Main.cs", New String("x"c, 500))
         OpenFile("script.py", "print('hello')")
 
         Assert.Equal({"Main.cs", "script.py"}, Tabs.TabPages.Cast(Of DevExpress.XtraTab.XtraTabPage)().Select(Function(page) page.Text).ToArray())
