@@ -345,6 +345,7 @@ Partial Public Class MainForm
         UndoChangesBarLargeButtonItem.Enabled = UndoBarLargeButtonItem.Enabled
         RedoBarLargeButtonItem.Enabled = hasViewer AndAlso viewer.CanRedo
         RedoBarLargeButtonItem3.Enabled = RedoBarLargeButtonItem.Enabled
+        ShareBarLargeButtonItem.Enabled = hasViewer AndAlso viewer.SupportsFacebook
 
         Dim statusVisibility As BarItemVisibility = If(hasViewer, BarItemVisibility.Always, BarItemVisibility.Never)
         SizeBarStaticItem.Visibility = statusVisibility
@@ -396,7 +397,9 @@ Partial Public Class MainForm
         NagTimer.Stop()
         Dim viewer As Common.Viewer = SelectedViewer()
         If viewer IsNot Nothing AndAlso viewer.ShowTimedNagScreen AndAlso Not LicenseManager.SuppressNagScreen Then
-            Common.NagScreen.ShowMessage(Me, Translator.MainInstance.TranslateString(viewer.NagScreenTitle), Translator.MainInstance.TranslateString(viewer.NagScreenBody))
+            Using nagScreen As New Common.NagScreen()
+                nagScreen.ShowMessage(Me, Translator.MainInstance.TranslateString(viewer.NagScreenTitle), Translator.MainInstance.TranslateString(viewer.NagScreenBody))
+            End Using
         End If
     End Sub
 
@@ -540,6 +543,10 @@ Partial Public Class MainForm
             viewer.Undo()
         End While
         UpdateViewerCommands()
+    End Sub
+
+    Private Sub ShareBarLargeButtonItem_ItemClick(ByVal sender As Object, ByVal e As ItemClickEventArgs) Handles ShareBarLargeButtonItem.ItemClick
+        SelectedViewer().UploadToFacebook()
     End Sub
 
     Private Sub CloseDemoNoticeBarButtonItem_ItemClick(ByVal sender As Object, ByVal e As ItemClickEventArgs) Handles CloseDemoNoticeBarButtonItem.ItemClick

@@ -16,11 +16,9 @@ namespace RaltaTec.Common {
 		private Button registerButton;
 		private Button closeButton;
 
-		private NagScreen(string title, string body) {
+		public NagScreen() {
 			InitializeComponent();
 			Text = Application.ProductName;
-			titleLabel.Text = title;
-			bodyLabel.Text = body;
 			registerButton.Text = Translator.MainInstance.TranslateString(registerButton.Text);
 			closeButton.Text = Translator.MainInstance.TranslateString(closeButton.Text);
 		}
@@ -29,10 +27,10 @@ namespace RaltaTec.Common {
 		/// Shows the message and returns once it is closed: OK when the user registered a key from
 		/// it, Cancel otherwise.
 		/// </summary>
-		public static DialogResult ShowMessage(IWin32Window owner, string title, string body) {
-			using (NagScreen nagScreen = new NagScreen(title, body)) {
-				return nagScreen.ShowDialog(owner) == DialogResult.OK ? DialogResult.OK : DialogResult.Cancel;
-			}
+		public DialogResult ShowMessage(IWin32Window owner, string title, string body) {
+			titleLabel.Text = title;
+			bodyLabel.Text = body;
+			return ShowDialog(owner) == DialogResult.OK ? DialogResult.OK : DialogResult.Cancel;
 		}
 
 		private void OnRegisterClick(object sender, EventArgs e) {

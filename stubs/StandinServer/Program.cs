@@ -1,7 +1,8 @@
 // Stand-in for the servers RaltaTec talks to: the licence server, the update and plug-in download
 // servers, the Facebook server and the SMTP server. It answers on 127.0.0.1 only; the licence
 // service always refuses.
-// Usage: mono StandinServer.exe [port]   (port defaults to 8731; runs until the process is ended)
+// Usage: mono StandinServer.exe [port [facebook-upload-folder]]   (port defaults to 8731; runs until
+// the process is ended)
 using System;
 using System.Threading;
 
@@ -14,6 +15,9 @@ namespace StandinServer {
 			if (args.Length > 0 && !int.TryParse(args[0], out port)) {
 				Console.Error.WriteLine("Usage: StandinServer.exe [port]");
 				return 2;
+			}
+			if (args.Length > 1) {
+				FacebookService.UploadFolder = args[1];
 			}
 			using (Server server = new Server(port)) {
 				Console.WriteLine("Listening on http://127.0.0.1:{0}/", port);

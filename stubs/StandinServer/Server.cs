@@ -19,6 +19,7 @@ namespace StandinServer {
 		/// </summary>
 		public Server(int port) {
 			handlers[LicenceService.PathPrefix] = LicenceService.Handle;
+			handlers[FacebookService.PathPrefix] = FacebookService.Handle;
 
 			listener.Prefixes.Add(string.Format("http://127.0.0.1:{0}/", port));
 			listener.Start();

@@ -19,5 +19,21 @@ namespace RaltaTec.Common.Properties {
 			get { return (string)this["AudioVisualizationName"]; }
 			set { this["AudioVisualizationName"] = value; }
 		}
+
+		/// <summary>Where FacebookUploader signs in; the stand-in server answers here.</summary>
+		[UserScopedSetting]
+		[DefaultSettingValue("http://127.0.0.1:8731/facebook/signin")]
+		public string FacebookSignInAddress {
+			get { return (string)this["FacebookSignInAddress"]; }
+			set { this["FacebookSignInAddress"] = value; }
+		}
+
+		/// <summary>Where FacebookUploader sends each file.</summary>
+		[UserScopedSetting]
+		[DefaultSettingValue("http://127.0.0.1:8731/facebook/upload")]
+		public string FacebookUploadAddress {
+			get { return (string)this["FacebookUploadAddress"]; }
+			set { this["FacebookUploadAddress"] = value; }
+		}
 	}
 }
