@@ -258,12 +258,13 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub ShowInPage(ByVal page As DevExpress.XtraTab.XtraTabPage, ByVal viewerType As Type, ByVal filePath As String)
-        Dim viewer As Common.Viewer = CType(Activator.CreateInstance(viewerType), Common.Viewer)
-        viewer.Dock = DockStyle.Fill
+        Dim viewer As Common.Viewer = Nothing
         Try
+            viewer = CType(Activator.CreateInstance(viewerType), Common.Viewer)
+            viewer.Dock = DockStyle.Fill
             viewer.Open(filePath)
         Catch ex As Exception
-            viewer.Dispose()
+            viewer?.Dispose()
             XtraMessageBox.Show(ex.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Return
         End Try

@@ -1,6 +1,8 @@
 // Stand-in for DevExpress XtraRichEdit: a rich text editor built on the Windows Forms RichTextBox.
 using System;
 using System.Collections;
+using System.Drawing;
+using System.Drawing.Printing;
 using System.IO;
 using System.Reflection;
 using System.Windows.Forms;
@@ -59,10 +61,12 @@ namespace DevExpress.XtraRichEdit
             pendingRtf = null;
         }
 
-        // Loads a file; the format follows its extension (.rtf is rich text, anything else plain text).
+        // Loads a file; the format follows its extension (.rtf is rich text, .htm and .html HTML,
+        // anything else plain text).
         public void LoadDocument(string fileName)
         {
-            LoadDocument(fileName, string.Equals(Path.GetExtension(fileName), ".rtf", StringComparison.OrdinalIgnoreCase) ? DocumentFormat.Rtf : DocumentFormat.PlainText);
+            string extension = Path.GetExtension(fileName).ToLowerInvariant();
+            LoadDocument(fileName, extension == ".rtf" ? DocumentFormat.Rtf : extension == ".htm" || extension == ".html" ? DocumentFormat.Html : DocumentFormat.PlainText);
         }
 
         public void LoadDocument(string fileName, DocumentFormat format)
@@ -74,6 +78,8 @@ namespace DevExpress.XtraRichEdit
         {
             if (format == DocumentFormat.Rtf)
                 using (var reader = new StreamReader(stream, System.Text.Encoding.GetEncoding(28591))) SetRtf(reader.ReadToEnd());
+            else if (format == DocumentFormat.Html)
+                using (var reader = new StreamReader(stream, true)) SetRtf(HtmlToRtf.Convert(reader.ReadToEnd()));
             else
             {
                 pendingRtf = null;
@@ -84,6 +90,36 @@ namespace DevExpress.XtraRichEdit
         public void SaveDocument(string fileName, DocumentFormat format)
         {
             SaveFile(fileName, format == DocumentFormat.Rtf ? RichTextBoxStreamType.RichText : RichTextBoxStreamType.PlainText);
+        }
+
+        // Prints the text with the control's font, page by page, after the print dialog.
+        public void ShowPrintDialog()
+        {
+            using (var document = CreatePrintDocument())
+            using (var dialog = new PrintDialog { Document = document, UseEXDialog = true })
+                if (dialog.ShowDialog(this) == DialogResult.OK) document.Print();
+        }
+
+        public void ShowPrintPreview()
+        {
+            using (var document = CreatePrintDocument())
+            using (var dialog = new PrintPreviewDialog { Document = document })
+                dialog.ShowDialog(this);
+        }
+
+        PrintDocument CreatePrintDocument()
+        {
+            var document = new PrintDocument();
+            string remaining = null;
+            document.BeginPrint += (s, e) => remaining = Text;
+            document.PrintPage += (s, e) =>
+            {
+                e.Graphics.MeasureString(remaining, Font, e.MarginBounds.Size, StringFormat.GenericDefault, out int characters, out int lines);
+                e.Graphics.DrawString(remaining.Substring(0, characters), Font, Brushes.Black, e.MarginBounds, StringFormat.GenericDefault);
+                remaining = remaining.Substring(characters);
+                e.HasMorePages = characters > 0 && remaining.Length > 0;
+            };
+            return document;
         }
 
         // Changes between BeginUpdate and EndUpdate are laid out and drawn once, at EndUpdate.
