@@ -106,6 +106,7 @@ namespace RaltaTec.Views.Document {
 			if (index < 0) {
 				XtraMessageBox.Show(this, string.Format(Translator.MainInstance.TranslateString("\"{0}\" was not found."), searchText), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Information);
 			} else {
+				richEditControl1.Focus();
 				richEditControl1.Select(index, searchText.Length);
 				richEditControl1.ScrollToCaret();
 			}

@@ -105,7 +105,7 @@ namespace RaltaTec.Views.Xps
 
         public override void ZoomOut()
         {
-            base.ZoomIn();
+            base.ZoomOut();
             DocumentViewer.DecreaseZoom();
         }
 
