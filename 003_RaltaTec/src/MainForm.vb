@@ -532,14 +532,11 @@ Partial Public Class MainForm
     End Sub
 
     ''' <summary>
-    ''' Both items undo until the viewer can undo no more.
+    ''' Both items take back every change by reopening the file as it was saved: a viewer may answer
+    ''' CanUndo True at every step (the Excel viewer does), so undoing until it says no never ends.
     ''' </summary>
     Private Sub UndoAllChangesBarButtonItem_ItemClick(ByVal sender As Object, ByVal e As ItemClickEventArgs) Handles UndoAllChangesBarButtonItem.ItemClick, UndoChangesBarLargeButtonItem.ItemClick
-        Dim viewer As Common.Viewer = SelectedViewer()
-        While viewer.CanUndo
-            viewer.Undo()
-        End While
-        UpdateViewerCommands()
+        ReloadBarButtonItem_ItemClick(sender, e)
     End Sub
 
     Private Sub CloseDemoNoticeBarButtonItem_ItemClick(ByVal sender As Object, ByVal e As ItemClickEventArgs) Handles CloseDemoNoticeBarButtonItem.ItemClick
