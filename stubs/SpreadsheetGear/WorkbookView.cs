@@ -37,6 +37,7 @@ namespace SpreadsheetGear.Windows.Forms
             grid.CellValuePushed += OnCellValuePushed;
             grid.CellFormatting += OnCellFormatting;
             grid.SelectionChanged += OnSelectionChanged;
+            grid.CellStateChanged += OnSelectionChanged;
             tabs.Dock = DockStyle.Bottom;
             tabs.Alignment = TabAlignment.Bottom;
             tabs.Height = 24;
@@ -100,20 +101,31 @@ namespace SpreadsheetGear.Windows.Forms
         {
             refreshing = true;
             NPOI.SS.UserModel.IWorkbook book = workbook.Book;
-            tabs.TabPages.Clear();
-            for (int i = 0; i < book.NumberOfSheets; i++) tabs.TabPages.Add(book.GetSheetName(i));
-            tabs.SelectedIndex = book.ActiveSheetIndex;
+            string[] names = Enumerable.Range(0, book.NumberOfSheets).Select(book.GetSheetName).ToArray();
+            // Tabs are made anew only when the sheets change: a tab control takes the focus, which ends an edit.
+            if (!names.SequenceEqual(tabs.TabPages.Cast<TabPage>().Select(page => page.Text)))
+            {
+                tabs.TabPages.Clear();
+                foreach (string name in names) tabs.TabPages.Add(name);
+            }
+            if (tabs.SelectedIndex != book.ActiveSheetIndex) tabs.SelectedIndex = book.ActiveSheetIndex;
             int rows = Sheet.LastRowNum + 1, columns = 0;
             for (int i = Sheet.FirstRowNum; i < rows; i++) columns = Math.Max(columns, Sheet.GetRow(i)?.LastCellNum ?? 0);
-            grid.RowCount = 0;
-            grid.ColumnCount = Math.Max(columns + 10, 26);
-            foreach (DataGridViewColumn column in grid.Columns)
+            int wantedColumns = Math.Max(columns + 10, 26), wantedRows = Math.Max(rows + 50, 100);
+            if (grid.ColumnCount != wantedColumns)
             {
-                column.HeaderText = ColumnName(column.Index);
-                column.SortMode = DataGridViewColumnSortMode.NotSortable;
+                grid.ColumnCount = wantedColumns;
+                foreach (DataGridViewColumn column in grid.Columns)
+                {
+                    column.HeaderText = ColumnName(column.Index);
+                    column.SortMode = DataGridViewColumnSortMode.NotSortable;
+                }
             }
-            grid.RowCount = Math.Max(rows + 50, 100);
-            foreach (DataGridViewRow row in grid.Rows) row.HeaderCell.Value = (row.Index + 1).ToString();
+            if (grid.RowCount != wantedRows)
+            {
+                grid.RowCount = wantedRows;
+                foreach (DataGridViewRow row in grid.Rows) row.HeaderCell.Value = (row.Index + 1).ToString();
+            }
             refreshing = false;
             grid.Invalidate();
         }

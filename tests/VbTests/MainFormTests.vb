@@ -171,4 +171,27 @@ Public Class MainFormTests
         Assert.NotEmpty(CloseDialogs(Sub() Click("PrintPreviewBarButtonItem")).OfType(Of PrintPreviewDialog)())
     End Sub
 
+    <Fact>
+    Public Sub UndoAllChangesEndsOnAWorkbookWithItsSavedCells()
+        form.Show()
+        Dim filePath As String = Path.Combine(folder, "Prices.xlsx")
+        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data", "Prices.xlsx"), filePath)
+        GetType(MainForm).GetMethod("OpenFile", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, New Object() {filePath})
+        Dim grid As DataGridView = ExcelGrid()
+        grid.CurrentCell = grid(1, 1)
+        grid.BeginEdit(True)
+        grid.EditingControl.Text = "4"
+        grid.EndEdit()
+        Assert.Equal("4", ExcelGrid()(1, 1).FormattedValue)
+
+        Click("UndoAllChangesBarButtonItem")
+
+        Assert.Equal("1.5", ExcelGrid()(1, 1).FormattedValue)
+    End Sub
+
+    Private Function ExcelGrid() As DataGridView
+        Dim view As Views.Excel.ExcelView4 = Tabs.SelectedTabPage.Controls.OfType(Of Views.Excel.ExcelView4)().Single()
+        Return view.Controls.OfType(Of SpreadsheetGear.Windows.Forms.WorkbookView)().Single().Controls.OfType(Of DataGridView)().Single()
+    End Function
+
 End Class
