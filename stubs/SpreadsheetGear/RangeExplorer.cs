@@ -34,7 +34,7 @@ namespace SpreadsheetGear.Windows.Forms
             Text = "Range Explorer";
             ClientSize = new Size(460, 300);
             StartPosition = FormStartPosition.CenterParent;
-            var split = new SplitContainer { Dock = DockStyle.Fill, SplitterDistance = 160 };
+            var split = new SplitContainer { Dock = DockStyle.Fill, FixedPanel = FixedPanel.Panel1 };
             var tree = new TreeView { Dock = DockStyle.Fill, HideSelection = false };
             split.Panel1.Controls.Add(tree);
             TreeNode root = tree.Nodes.Add("Range " + CellName(range.Left, range.Top) + ":" + CellName(range.Right - 1, range.Bottom - 1));
@@ -44,7 +44,7 @@ namespace SpreadsheetGear.Windows.Forms
             italic = new CheckBox { Name = "italicCheckBox", Text = "Italic", Checked = font.IsItalic };
             border = Choice("borderComboBox", Enum.GetNames(typeof(BorderStyle)), style.BorderTop.ToString());
             fill = Choice("fillComboBox", new[] { "None" }.Concat(Enum.GetValues(typeof(KnownColor)).Cast<KnownColor>()
-                .Where(known => !Color.FromKnownColor(known).IsSystemColor).Select(known => known.ToString())).ToArray(),
+                .Where(known => !Color.FromKnownColor(known).IsSystemColor && Color.FromKnownColor(known).A == 255).Select(known => known.ToString())).ToArray(),
                 color.IsEmpty ? "None" : ColorTranslator.ToHtml(color));
             locked = new CheckBox { Name = "lockedCheckBox", Text = "Locked", Checked = style.IsLocked };
             AddPart(root, split.Panel2, "Number", numberFormat);
@@ -72,6 +72,7 @@ namespace SpreadsheetGear.Windows.Forms
             buttons.Controls.Add(ok);
             Controls.Add(split);
             Controls.Add(buttons);
+            split.SplitterDistance = 160;
             AcceptButton = ok;
             CancelButton = cancel;
         }

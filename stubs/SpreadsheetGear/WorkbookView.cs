@@ -237,7 +237,7 @@ namespace SpreadsheetGear.Windows.Forms
             document.PrintPage += (s, e) =>
             {
                 NPOI.SS.UserModel.ISheet sheet = Sheet;
-                int columns = 0, width = 100, height = grid.Font.Height + 6;
+                int columns = 0, width = 100, height = (int)Math.Ceiling(grid.Font.GetHeight(e.Graphics)) + 6;
                 for (int i = 0; i <= sheet.LastRowNum; i++) columns = Math.Max(columns, sheet.GetRow(i)?.LastCellNum ?? 0);
                 Rectangle bounds = e.MarginBounds;
                 int y = bounds.Top;
@@ -246,7 +246,7 @@ namespace SpreadsheetGear.Windows.Forms
                     {
                         var box = new Rectangle(bounds.Left + column * width, y, width, height);
                         e.Graphics.DrawRectangle(Pens.Gray, box);
-                        e.Graphics.DrawString(workbook.DisplayText(sheet, next, column), grid.Font, Brushes.Black, Rectangle.Inflate(box, -2, -2));
+                        e.Graphics.DrawString(workbook.DisplayText(sheet, next, column), grid.Font, Brushes.Black, new RectangleF(box.X + 2, box.Y + 3, box.Width - 4, box.Height - 3), StringFormat.GenericTypographic);
                     }
                 e.HasMorePages = next <= sheet.LastRowNum;
             };
