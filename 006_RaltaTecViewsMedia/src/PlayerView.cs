@@ -120,6 +120,8 @@ public class PlayerView : Viewer, ITranslatable {
         public override void Open(string filePath)
         {
             base.Open(filePath);
+            // The engine's first events come before the view is shown and are invoked on its handle.
+            if (!IsHandleCreated) CreateHandle();
             InitPlay();
         }
 
