@@ -49,6 +49,7 @@ namespace Implementation
 	internal sealed class MediaItem : IMedia
 	{
 		private readonly List<string> options = new List<string>();
+		private bool parsed;
 
 		internal MediaItem(string input)
 		{
@@ -70,7 +71,8 @@ namespace Implementation
 
 		public void Parse(bool async)
 		{
-			if (Length >= 0) return;
+			if (parsed) return;
+			parsed = true;
 			try
 			{
 				using (TagLib.File file = TagLib.File.Create(Input))

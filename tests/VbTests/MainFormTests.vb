@@ -164,6 +164,28 @@ Public Class MainFormTests
     End Sub
 
     <Fact>
+    Public Sub MediaOpensOnceItsPlugInIsInstalledWithoutTimedNag()
+        form.Show()
+        Dim openVideo As Action = Sub() GetType(MainForm).GetMethod("OpenFile", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, New Object() {Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data", "Clip.mp4")})
+        Dim plugin As String = Path.Combine(Application.StartupPath, "Media")
+        If Directory.Exists(plugin) Then Directory.Delete(plugin)
+
+        Assert.NotEmpty(CloseDialogs(openVideo))
+        Assert.Empty(Tabs.TabPages(0).Controls.OfType(Of Common.Viewer)())
+
+        Directory.CreateDirectory(plugin)
+        Try
+            openVideo()
+            Assert.IsType(Of Views.Media.PlayerView)(Tabs.SelectedTabPage.Controls(0))
+            Assert.EndsWith("to play full media.", Member(Of BarButtonItem)("RegisterDemoBarButtonItem2").Caption)
+            Assert.Empty(CloseDialogs(Sub() GetType(MainForm).GetMethod("NagTimer_Tick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, New Object() {Nothing, EventArgs.Empty})))
+            Click("CloseAllBarButtonItem")
+        Finally
+            Directory.Delete(plugin)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub PrintPreviewShowsTheViewersPages()
         form.Show()
         OpenFile("Main.cs", "class Main { }")

@@ -12,6 +12,16 @@ namespace RaltaTec.Common.Properties {
 			get { return defaultInstance; }
 		}
 
+		/// <summary>
+		/// Mono writes a setting still at its default value as empty; setting each to its value first keeps it.
+		/// </summary>
+		public override void Save() {
+			foreach (SettingsProperty property in Properties) {
+				this[property.Name] = this[property.Name];
+			}
+			base.Save();
+		}
+
 		/// <summary>The visualization the media viewer shows for audio files.</summary>
 		[UserScopedSetting]
 		[DefaultSettingValue("Scope")]
