@@ -54,7 +54,7 @@ public class PlayerView : Viewer, ITranslatable {
             InitializeComponent();
             ((ITranslatable)this).Translate();
 
-            UISync.Init(this);
+            uiSync.Init(this);
             UpdateSystemTime();
         }
 
@@ -177,16 +177,16 @@ public class PlayerView : Viewer, ITranslatable {
         private void Events_PlayerLengthChanged(object sender, MediaPlayerLengthChanged e)
         {
             currentDuration = TimeSpan.FromMilliseconds(e.NewLength);
-            UISync.Execute(() => this.durationTimeLabel.Text = currentDuration.ToString().Substring(0, 8));
+            uiSync.Execute(() => this.durationTimeLabel.Text = currentDuration.ToString().Substring(0, 8));
             
             if (e.NewLength != 0)
             {
-                UISync.Execute(() => this.timelineTrackBar.Maximum = e.NewLength);
+                uiSync.Execute(() => this.timelineTrackBar.Maximum = e.NewLength);
                 durationAvailable = true;
             }
             else
             {
-                UISync.Execute(() => this.timelineTrackBar.Maximum = 100.0);
+                uiSync.Execute(() => this.timelineTrackBar.Maximum = 100.0);
                 durationAvailable = false;
             }
         }
@@ -204,8 +204,8 @@ public class PlayerView : Viewer, ITranslatable {
             // otherwise, we can only report the new position (between 0.0 and 1.0)
             if (durationAvailable)
             {
-                UISync.Execute(() => this.timelineTrackBar.Value = this.timelineTrackBar.Maximum* e.NewPosition);
-                UISync.Execute(()=> CheckDemoLimit(e.NewPosition));
+                uiSync.Execute(() => this.timelineTrackBar.Value = this.timelineTrackBar.Maximum* e.NewPosition);
+                uiSync.Execute(()=> CheckDemoLimit(e.NewPosition));
                 timelineTrackBar.Value = timelineTrackBar.Maximum * e.NewPosition;
                 CheckDemoLimit(e.NewPosition);
                 CheckDemoLimit(e.NewPosition);
@@ -220,8 +220,8 @@ public class PlayerView : Viewer, ITranslatable {
     // if we know the length of the media, we can report the new time position
     // otherwise, we can only report the new position (between 0.0 and 1.0)
     if (durationAvailable) {
-      UISync.Execute(() => this.timelineTrackBar.Value = this.timelineTrackBar.Maximum * newPosition);
-      UISync.Execute(() => CheckDemoLimit(newPosition));
+      uiSync.Execute(() => this.timelineTrackBar.Value = this.timelineTrackBar.Maximum * newPosition);
+      uiSync.Execute(() => CheckDemoLimit(newPosition));
       timelineTrackBar.Value = timelineTrackBar.Maximum * newPosition;
       CheckDemoLimit(newPosition);
       CheckDemoLimit(newPosition);
@@ -232,17 +232,17 @@ public class PlayerView : Viewer, ITranslatable {
 
         private void Events_PlayerPlaying(object sender, EventArgs e)
         {
-            UISync.Execute(SetPlayingUIState);
+            uiSync.Execute(SetPlayingUIState);
         }
 
         private void Events_PlayerPaused(object sender, EventArgs e)
         {
-            UISync.Execute(SetPausedUIState);
+            uiSync.Execute(SetPausedUIState);
         }
 
         private void Events_PlayerStopped(object sender, EventArgs e)
         {
-            UISync.Execute(SetStoppedUIState);
+            uiSync.Execute(SetStoppedUIState);
         }
 
         private void Events_PlayerEncounteredError(object sender, EventArgs e)
@@ -256,12 +256,12 @@ public class PlayerView : Viewer, ITranslatable {
 
         private void Events_MediaEnded(object sender, EventArgs e)
         {
-            UISync.Execute(SetStoppedUIState);
+            uiSync.Execute(SetStoppedUIState);
         }
 
         private void Events_TimeChanged(object sender, MediaPlayerTimeChanged e)
         {
-            UISync.Execute(() => this.currentTimeLabel.Text = TimeSpan.FromMilliseconds(e.NewTime).ToString().Substring(0, 8));
+            uiSync.Execute(() => this.currentTimeLabel.Text = TimeSpan.FromMilliseconds(e.NewTime).ToString().Substring(0, 8));
         }
 
         private void playButton_Click(object sender, EventArgs e)
@@ -366,7 +366,7 @@ public class PlayerView : Viewer, ITranslatable {
         private bool isPlayList;
         private bool nagFlag;
         private IMediaPlayerFactory m_factory;
-        private static IPlayer player;
+        private IPlayer player;
         private IMedia media;
         private IMediaList playlist;
 
@@ -505,16 +505,19 @@ public class PlayerView : Viewer, ITranslatable {
 
         }
 
+        // Each view marshals its engine's events onto its own handle.
+        private readonly UISync uiSync = new UISync();
+
         private class UISync
         {
-            private static ISynchronizeInvoke Sync;
+            private ISynchronizeInvoke Sync;
 
-            public static void Init(ISynchronizeInvoke sync)
+            public void Init(ISynchronizeInvoke sync)
             {
                 Sync = sync;
             }
 
-            public static void Execute(Action action)
+            public void Execute(Action action)
             {
                 Sync.BeginInvoke(action, null);
             }

@@ -175,6 +175,22 @@ namespace RaltaTec.Tests
 		}
 
 		[Fact]
+		public void ClosingAnotherVideoLeavesThisOneWorking()
+		{
+			PlayerView view = Show(new PlayerView(), Path.Combine(Data, "Clip.mp4"));
+			using (var other = new PlayerView())
+			{
+				other.Open(Path.Combine(Data, "Clip.mp4"));
+				other.Close();
+			}
+
+			Assert.True(PumpUntil(() => Text(view, "currentTimeLabel") == "00:00:01"));
+			Field<SkinButton>(view, "pauseButton").PerformClick();
+			Assert.True(PumpUntil(() => Field<SkinButton>(view, "playButton").Visible));
+			Assert.Equal(MediaState.Paused, Field<IMedia>(view, "media").State);
+		}
+
+		[Fact]
 		public void ClosingStopsThePlayerAndStoresTheVolume()
 		{
 			PlayerView view = Show(new PlayerView(), Path.Combine(Data, "Clip.mp4"));
