@@ -195,7 +195,7 @@ namespace RaltaTec.Views.Pdf
             {
                 searching = false;
                 //  End of search reached?
-                if (this.CurrentSearchPage == lastPageIndex)
+                if (this.CurrentSearchPage == lastPageIndex && (this.CurrentResults == null || this.CurrentSearchResultIndex >= this.CurrentResults.Count - 1))
                 {
                     // Resetting here makes the next FindNext start again from the first page.
                     this.ResetSearchPositions();

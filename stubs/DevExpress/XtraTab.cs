@@ -34,12 +34,15 @@ namespace DevExpress.XtraTab
     {
         string tooltip = "";
         Image image;
+        bool pageEnabled = true;
 
         public XtraTabPage() { }
 
         public override string Text { get => base.Text; set { base.Text = value; TabControl?.RefreshHeader(); } }
         public string Tooltip { get => tooltip; set { tooltip = value ?? ""; TabControl?.RefreshHeader(); } }
         public Image Image { get => image; set { image = value; TabControl?.RefreshHeader(); } }
+        // A disabled page's header can't be clicked.
+        public bool PageEnabled { get => pageEnabled; set { pageEnabled = value; TabControl?.RefreshHeader(); } }
         public XtraTabControl TabControl { get; internal set; }
     }
 
@@ -207,7 +210,7 @@ namespace DevExpress.XtraTab
             foreach (var page in TabPages)
             {
                 var p = page;
-                var tab = new DevExpress.XtraBars.ButtonView { Text = p.Text, Image = p.Image, Checked = p == selected, ToolTipText = p.Tooltip, AutoToolTip = false };
+                var tab = new DevExpress.XtraBars.ButtonView { Text = p.Text, Image = p.Image, Checked = p == selected, ToolTipText = p.Tooltip, AutoToolTip = false, Enabled = p.PageEnabled };
                 tab.DisplayStyle = p.Image != null ? ToolStripItemDisplayStyle.ImageAndText : ToolStripItemDisplayStyle.Text;
                 tab.Click += (s, e) => { Select(p); OnClick(EventArgs.Empty); };
                 header.Items.Add(tab);
