@@ -1,5 +1,6 @@
 // Stand-in for the O2S PDF components: the pages of a PDF file as PdfPig reads them (size, words at
-// their positions, text with the place of every character) and the plain drawing of a page.
+// their positions letter by letter, text with the place of every character) and the plain drawing
+// of a page.
 using System;
 using System.Collections.Generic;
 using System.Drawing;
@@ -11,9 +12,9 @@ using UglyToad.PdfPig.Content;
 
 namespace O2S.Components
 {
-    // A word to draw: its text, the left end of its base line and its size, in points from the
-    // page's top-left corner.
-    internal class PageWord
+    // A letter of a word to draw: its text, the left end of its base line and its size, in points
+    // from the page's top-left corner.
+    internal class PageGlyph
     {
         public string Text;
         public PointF BaseLine;
@@ -24,7 +25,7 @@ namespace O2S.Components
     {
         public float Width;
         public float Height;
-        public readonly List<PageWord> Words = new List<PageWord>();
+        public readonly List<PageGlyph> Glyphs = new List<PageGlyph>();
         public string Text = "";
         // The place of each character of Text on the page; empty for the spaces and line breaks
         // put between words.
@@ -67,13 +68,13 @@ namespace O2S.Components
                         text.Append(c);
                         CharBounds.Add(bounds);
                     }
+                    Glyphs.Add(new PageGlyph
+                    {
+                        Text = letter.Value,
+                        BaseLine = new PointF((float)letter.StartBaseLine.X, Height - (float)letter.StartBaseLine.Y),
+                        Size = (float)letter.PointSize,
+                    });
                 }
-                Words.Add(new PageWord
-                {
-                    Text = word.Text,
-                    BaseLine = new PointF((float)first.StartBaseLine.X, Height - (float)first.StartBaseLine.Y),
-                    Size = (float)first.PointSize,
-                });
             }
             Text = text.ToString();
         }
@@ -107,12 +108,12 @@ namespace O2S.Components
             graphics.TextRenderingHint = System.Drawing.Text.TextRenderingHint.AntiAlias;
             FontFamily family = FontFamily.GenericSansSerif;
             float ascent = (float)family.GetCellAscent(FontStyle.Regular) / family.GetEmHeight(FontStyle.Regular);
-            foreach (var group in Words.GroupBy(w => w.Size))
+            foreach (var group in Glyphs.GroupBy(g => g.Size))
             {
                 using (var font = new Font(family, Math.Max(group.Key, 1f), GraphicsUnit.World))
                 {
-                    foreach (PageWord word in group)
-                        graphics.DrawString(word.Text, font, Brushes.Black, word.BaseLine.X, word.BaseLine.Y - ascent * font.Size, StringFormat.GenericTypographic);
+                    foreach (PageGlyph glyph in group)
+                        graphics.DrawString(glyph.Text, font, Brushes.Black, glyph.BaseLine.X, glyph.BaseLine.Y - ascent * font.Size, StringFormat.GenericTypographic);
                 }
             }
             graphics.Restore(state);
