@@ -26,7 +26,7 @@ Public Class StartupTests
         Run("/unassociate")
 
         Run("/associate")
-        For Each extension As String In {".cs", ".py", ".sql"}
+        For Each extension As String In {".cs", ".py", ".sql", ".pdf"}
             Using key As RegistryKey = Registry.ClassesRoot.OpenSubKey(extension)
                 Assert.Equal("RaltaTec", key.GetValue(""))
             End Using
