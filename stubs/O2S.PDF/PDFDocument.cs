@@ -47,11 +47,11 @@ namespace O2S.Components.PDFView4NET
             set
             {
                 var pages = new List<PDFPage>();
-                foreach (PageContent content in PageContent.Read(value))
-                    pages.Add(new PDFPage(content, pages.Count));
                 var bookmarks = new List<PDFBookmark>();
                 using (PdfDocument document = PdfDocument.Open(value))
                 {
+                    foreach (PageContent content in PageContent.Read(document))
+                        pages.Add(new PDFPage(content, pages.Count));
                     if (document.TryGetBookmarks(out Bookmarks outline))
                         bookmarks.AddRange(outline.Roots.Select(node => new PDFBookmark(node)));
                 }

@@ -3,6 +3,7 @@
 using System;
 using System.Collections.Generic;
 using System.Drawing;
+using UglyToad.PdfPig;
 
 namespace O2S.Components.PDFRender4NET
 {
@@ -21,7 +22,11 @@ namespace O2S.Components.PDFRender4NET
 
         PDFFile(List<PageContent> pages) { this.pages = pages; }
 
-        public static PDFFile Open(string filePath) => new PDFFile(PageContent.Read(filePath));
+        public static PDFFile Open(string filePath)
+        {
+            using (PdfDocument document = PdfDocument.Open(filePath))
+                return new PDFFile(PageContent.Read(document));
+        }
 
         public int PageCount => pages.Count;
 

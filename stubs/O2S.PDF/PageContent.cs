@@ -31,14 +31,11 @@ namespace O2S.Components
         // put between words.
         public readonly List<RectangleF> CharBounds = new List<RectangleF>();
 
-        public static List<PageContent> Read(string filePath)
+        public static List<PageContent> Read(PdfDocument document)
         {
             var pages = new List<PageContent>();
-            using (PdfDocument document = PdfDocument.Open(filePath))
-            {
-                foreach (Page page in document.GetPages())
-                    pages.Add(new PageContent(page));
-            }
+            foreach (Page page in document.GetPages())
+                pages.Add(new PageContent(page));
             return pages;
         }
 

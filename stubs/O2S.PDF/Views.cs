@@ -30,7 +30,7 @@ namespace O2S.Components.PDFView4NET
 
     public class PDFPageView : UserControl
     {
-        const int Margin = 10;
+        const int PageMargin = 10;
         PDFDocument document;
         int pageNumber;
         double zoom = 100;
@@ -120,12 +120,12 @@ namespace O2S.Components.PDFView4NET
             RectangleF place = ToView(result.Place);
             Rectangle view = ClientRectangle;
             if (!view.Contains(Rectangle.Round(place)))
-                ScrollPosition = new Point(Math.Max(0, (int)place.X - Margin - AutoScrollPosition.X), Math.Max(0, (int)place.Y - Margin - AutoScrollPosition.Y));
+                ScrollPosition = new Point(Math.Max(0, (int)place.X - PageMargin - AutoScrollPosition.X), Math.Max(0, (int)place.Y - PageMargin - AutoScrollPosition.Y));
         }
 
         PageContent CurrentPage => document != null && pageNumber < document.Pages.Count ? document.Pages[pageNumber].Content : null;
 
-        float Scale
+        float PixelsPerPoint
         {
             get
             {
@@ -137,8 +137,8 @@ namespace O2S.Components.PDFView4NET
         // A place on the page, in points, as a place in the control, in pixels.
         RectangleF ToView(RectangleF place)
         {
-            float scale = Scale;
-            return new RectangleF(Margin + AutoScrollPosition.X + place.X * scale, Margin + AutoScrollPosition.Y + place.Y * scale, place.Width * scale, place.Height * scale);
+            float scale = PixelsPerPoint;
+            return new RectangleF(PageMargin + AutoScrollPosition.X + place.X * scale, PageMargin + AutoScrollPosition.Y + place.Y * scale, place.Width * scale, place.Height * scale);
         }
 
         void OnDocumentChanged(object sender, EventArgs e)
@@ -150,8 +150,8 @@ namespace O2S.Components.PDFView4NET
         void UpdateScrollSize()
         {
             PageContent page = CurrentPage;
-            float scale = Scale;
-            AutoScrollMinSize = page == null ? Size.Empty : new Size((int)(page.Width * scale) + 2 * Margin, (int)(page.Height * scale) + 2 * Margin);
+            float scale = PixelsPerPoint;
+            AutoScrollMinSize = page == null ? Size.Empty : new Size((int)(page.Width * scale) + 2 * PageMargin, (int)(page.Height * scale) + 2 * PageMargin);
             Invalidate();
         }
 
@@ -160,9 +160,9 @@ namespace O2S.Components.PDFView4NET
             base.OnPaint(e);
             PageContent page = CurrentPage;
             if (page == null) return;
-            float scale = Scale;
+            float scale = PixelsPerPoint;
             var state = e.Graphics.Save();
-            e.Graphics.TranslateTransform(Margin + AutoScrollPosition.X, Margin + AutoScrollPosition.Y);
+            e.Graphics.TranslateTransform(PageMargin + AutoScrollPosition.X, PageMargin + AutoScrollPosition.Y);
             e.Graphics.ScaleTransform(scale, scale);
             page.Draw(e.Graphics, 0, 0);
             e.Graphics.Restore(state);
