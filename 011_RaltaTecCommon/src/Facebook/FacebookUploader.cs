@@ -6,6 +6,7 @@ using System.Linq;
 using System.Net;
 using System.Text;
 using System.Windows.Forms;
+using DevExpress.XtraEditors;
 using RaltaTec.Common.Properties;
 using RaltaTec.Localization;
 
@@ -46,11 +47,11 @@ namespace RaltaTec.Facebook {
 					}
 				}
 			} catch (WebException ex) {
-				MessageBox.Show(owner, Translator.MainInstance.TranslateString("Facebook upload error.") + Environment.NewLine + ex.Message,
+				XtraMessageBox.Show(owner, Translator.MainInstance.TranslateString("Facebook upload error.") + Environment.NewLine + ex.Message,
 					Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error);
 				return;
 			}
-			MessageBox.Show(owner, string.Format(Translator.MainInstance.TranslateString("{0} file(s) shared on Facebook."), files.Length),
+			XtraMessageBox.Show(owner, string.Format(Translator.MainInstance.TranslateString("{0} file(s) shared on Facebook."), files.Length),
 				Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Information);
 		}
 
