@@ -355,8 +355,12 @@ namespace DevExpress.XtraBars
 
         internal override ToolStripItem CreateView(StripKind kind)
         {
-            BaseEdit editor = edit != null ? edit.CreateEditor() : new TextEdit();
-            editor.EditValue = editValue;
+            // Making the editor shows the item's value without raising the settings' change events.
+            RepositoryItem settings = edit ?? new RepositoryItemTextEdit();
+            BaseEdit editor;
+            settings.Quiet++;
+            try { editor = settings.CreateEditor(); editor.EditValue = editValue; }
+            finally { settings.Quiet--; }
             editor.EditValueChanged += (s, e) => EditValue = editor.EditValue;
             return new EditView(editor);
         }

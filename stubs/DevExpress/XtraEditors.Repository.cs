@@ -33,8 +33,10 @@ namespace DevExpress.XtraEditors.Repository
         internal event EventHandler Changed;
 
         protected void OnChanged() => Changed?.Invoke(this, EventArgs.Empty);
-        internal void RaiseEditValueChanging(object sender, ChangingEventArgs e) => EditValueChanging?.Invoke(sender, e);
-        internal void RaiseEditValueChanged(object sender, EventArgs e) => EditValueChanged?.Invoke(sender, e);
+        // While above zero, editors being made show their first value without raising the events.
+        internal int Quiet;
+        internal void RaiseEditValueChanging(object sender, ChangingEventArgs e) { if (Quiet == 0) EditValueChanging?.Invoke(sender, e); }
+        internal void RaiseEditValueChanged(object sender, EventArgs e) { if (Quiet == 0) EditValueChanged?.Invoke(sender, e); }
 
         // An editor control that uses these settings (as a bar or cell shows it).
         public abstract BaseEdit CreateEditor();
