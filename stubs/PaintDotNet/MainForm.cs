@@ -265,18 +265,24 @@ namespace PaintDotNet
             EndChange();
         }
 
-        // Copies the selected part (or the whole image) to the clipboard.
+        // Copies the selected part (or the whole image) to the clipboard, as PNG data (Mono's
+        // clipboard keeps no bitmaps).
         public void DoCopy()
         {
+            var png = new MemoryStream();
             using (Bitmap part = Image.Clone(Area, PixelFormat.Format32bppArgb))
-                Clipboard.SetImage(part);
+                part.Save(png, ImageFormat.Png);
+            var data = new DataObject();
+            data.SetData("PNG", false, png);
+            Clipboard.SetDataObject(data, true);
         }
 
         // Draws the clipboard's image at the top left of the selection (or of the image) and selects it.
         public void DoPaste()
         {
-            Image pasted = Clipboard.GetImage();
-            if (pasted == null) return;
+            var png = Clipboard.GetDataObject()?.GetData("PNG") as Stream;
+            if (png == null) return;
+            var pasted = new Bitmap(png);
             Point at = selection == null ? Point.Empty : Area.Location;
             Edit(image =>
             {
@@ -433,6 +439,7 @@ namespace PaintDotNet
             }
 
             protected override bool IsInputKey(Keys keyData) => true;
+            protected override bool IsInputChar(char charCode) => true;
 
             protected override void OnPaint(PaintEventArgs e)
             {
