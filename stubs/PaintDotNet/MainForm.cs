@@ -184,15 +184,24 @@ namespace PaintDotNet
         public void ActivateText() => Activate(new TextTool());
         public void ActivateZoom() => Activate(new ZoomTool());
 
-        public void DoRotateClockwise() => Transform(RotateFlipType.Rotate90FlipNone);
-        public void DoRotateCounterClockwise() => Transform(RotateFlipType.Rotate270FlipNone);
-        public void FlipHorizontal() => Transform(RotateFlipType.RotateNoneFlipX);
-        public void FlipVertical() => Transform(RotateFlipType.RotateNoneFlipY);
+        public void DoRotateClockwise() => Transform(true, (x, y, w, h) => new Point(h - 1 - y, x));
+        public void DoRotateCounterClockwise() => Transform(true, (x, y, w, h) => new Point(y, w - 1 - x));
+        public void FlipHorizontal() => Transform(false, (x, y, w, h) => new Point(w - 1 - x, y));
+        public void FlipVertical() => Transform(false, (x, y, w, h) => new Point(x, h - 1 - y));
 
-        void Transform(RotateFlipType how)
+        // Moves every pixel to the place given for it (libgdiplus' RotateFlip loses some flips).
+        void Transform(bool turn, Func<int, int, int, int, Point> to)
         {
-            var changed = new Bitmap(Image);
-            changed.RotateFlip(how);
+            int w = Image.Width, h = Image.Height;
+            var changed = turn ? new Bitmap(h, w, PixelFormat.Format32bppArgb) : new Bitmap(w, h, PixelFormat.Format32bppArgb);
+            int[] src = Pixels.Read(Image), dst = new int[src.Length];
+            for (int y = 0; y < h; y++)
+                for (int x = 0; x < w; x++)
+                {
+                    Point p = to(x, y, w, h);
+                    dst[p.Y * changed.Width + p.X] = src[y * w + x];
+                }
+            Pixels.Write(changed, dst);
             Replace(changed);
         }
 
