@@ -171,4 +171,30 @@ Public Class MainFormTests
         Assert.NotEmpty(CloseDialogs(Sub() Click("PrintPreviewBarButtonItem")).OfType(Of PrintPreviewDialog)())
     End Sub
 
+    <Fact>
+    Public Sub UndoRedoAndUndoAllChangesFollowThePictureViewer()
+        form.Show()
+        Dim picture As String = Path.Combine(folder, "Picture.png")
+        Using image As New Drawing.Bitmap(4, 3)
+            image.Save(picture, Drawing.Imaging.ImageFormat.Png)
+        End Using
+        GetType(MainForm).GetMethod("OpenFile", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, New Object() {picture})
+        Application.DoEvents()
+        Dim view As Views.Picture.PictureView = Tabs.SelectedTabPage.Controls.OfType(Of Views.Picture.PictureView)().Single()
+        Dim rotate As BarItem = CType(GetType(Views.Picture.PictureView).GetField("rotateCWBarButtonItem", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(view), BarItem)
+        Assert.False(Member(Of BarItem)("UndoBarLargeButtonItem").Enabled)
+
+        rotate.PerformClick()
+        rotate.PerformClick()
+        Assert.True(Member(Of BarItem)("UndoBarLargeButtonItem").Enabled)
+        Click("UndoBarLargeButtonItem")
+        Assert.True(Member(Of BarItem)("RedoBarLargeButtonItem").Enabled)
+        Click("RedoBarLargeButtonItem")
+        Assert.False(Member(Of BarItem)("RedoBarLargeButtonItem").Enabled)
+        Click("UndoAllChangesBarButtonItem")
+        Assert.False(view.CanUndo)
+        Assert.False(Member(Of BarItem)("UndoBarLargeButtonItem").Enabled)
+        Assert.True(Member(Of BarItem)("RedoBarLargeButtonItem").Enabled)
+    End Sub
+
 End Class

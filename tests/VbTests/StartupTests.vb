@@ -31,6 +31,9 @@ Public Class StartupTests
                 Assert.Equal("RaltaTec", key.GetValue(""))
             End Using
         Next
+        Using key As RegistryKey = Registry.ClassesRoot.OpenSubKey(".tiff")
+            Assert.Equal("RaltaTec", key.GetValue(""))
+        End Using
         Using command As RegistryKey = Registry.ClassesRoot.OpenSubKey("RaltaTec\Shell\Open\Command")
             Assert.EndsWith("RaltaTec.exe ""%1""", CStr(command.GetValue("")))
         End Using
