@@ -1,9 +1,11 @@
 using System;
 using System.Collections.Generic;
+using System.Diagnostics;
 using System.Drawing;
 using System.IO;
 using System.Linq;
 using System.Reflection;
+using System.Threading;
 using System.Windows.Forms;
 using DevExpress.XtraEditors;
 using RaltaTec.Views.Picture;
@@ -79,7 +81,7 @@ namespace RaltaTec.Tests
 		// Answers the next dialog: sets its number fields in order and presses OK.
 		static void AnswerValues(params int[] values)
 		{
-			var timer = new Timer { Interval = 200 };
+			var timer = new System.Windows.Forms.Timer { Interval = 200 };
 			timer.Tick += (s, e) =>
 			{
 				Form dialog = Application.OpenForms.Cast<Form>().FirstOrDefault(f => f.Modal);
@@ -255,6 +257,31 @@ namespace RaltaTec.Tests
 			}
 		}
 
+		static int CompletedPrintJobs()
+		{
+			var info = new ProcessStartInfo("lpstat", "-W completed -o") { RedirectStandardOutput = true, UseShellExecute = false };
+			using (Process lpstat = Process.Start(info))
+			{
+				string jobs = lpstat.StandardOutput.ReadToEnd();
+				lpstat.WaitForExit();
+				return jobs.Split('\n').Count(line => line.Trim().Length > 0);
+			}
+		}
+
+		[Fact]
+		public void PrintSendsThePictureToTheChosenPrinter()
+		{
+			using (PictureView view = OpenView("Colours.png"))
+			{
+				int before = CompletedPrintJobs();
+				AnswerValues();
+				view.Print();
+				for (int i = 0; i < 60 && CompletedPrintJobs() == before; i++) Thread.Sleep(250);
+
+				Assert.True(CompletedPrintJobs() > before);
+			}
+		}
+
 		[Fact]
 		public void SaveWritesTheChangeAndSaveAsAnotherFormatMovesTheView()
 		{
@@ -280,7 +307,7 @@ namespace RaltaTec.Tests
 		// Types the path into the save dialog's name box and presses Save.
 		static void AnswerSaveDialog(string path)
 		{
-			var timer = new Timer { Interval = 200 };
+			var timer = new System.Windows.Forms.Timer { Interval = 200 };
 			timer.Tick += (s, e) =>
 			{
 				Form dialog = Application.OpenForms.Cast<Form>().FirstOrDefault(f => f.Modal);
