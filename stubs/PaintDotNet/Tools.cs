@@ -113,15 +113,24 @@ namespace PaintDotNet.Tools
                 stack.Push(new Point(q.X + 1, q.Y)); stack.Push(new Point(q.X - 1, q.Y));
                 stack.Push(new Point(q.X, q.Y + 1)); stack.Push(new Point(q.X, q.Y - 1));
             }
-            // One rectangle for each run of taken pixels in a row.
-            for (int y = 0; y < h; y++)
-                for (int x = 0; x < w; x++)
+            // One rectangle for each run of taken pixels, grown downwards while the rows below repeat it.
+            var open = new System.Collections.Generic.Dictionary<int, Rectangle>();
+            for (int y = 0; y <= h; y++)
+            {
+                var next = new System.Collections.Generic.Dictionary<int, Rectangle>();
+                for (int x = 0; y < h && x < w; x++)
                 {
                     if (!taken[y * w + x]) continue;
                     int start = x;
                     while (x < w && taken[y * w + x]) x++;
-                    path.AddRectangle(new Rectangle(start, y, x - start, 1));
+                    Rectangle run;
+                    int key = start * (w + 1) + x;
+                    next[key] = open.TryGetValue(key, out run) ? new Rectangle(run.X, run.Y, run.Width, run.Height + 1) : new Rectangle(start, y, x - start, 1);
+                    open.Remove(key);
                 }
+                foreach (Rectangle done in open.Values) path.AddRectangle(done);
+                open = next;
+            }
             Editor.SetSelection(path);
         }
     }
