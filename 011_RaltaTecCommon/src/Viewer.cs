@@ -144,10 +144,10 @@ namespace RaltaTec.Common {
 
 		/// <summary>
 		/// Whether the main window shows the nag screen on a timer while this viewer is open in demo
-		/// mode.
+		/// mode; a viewer that gives no nag screen title has nothing to show there.
 		/// </summary>
 		public virtual bool ShowTimedNagScreen {
-			get { return true; }
+			get { return !string.IsNullOrEmpty(NagScreenTitle); }
 		}
 
 		/// <summary>Text of the demo bar shown above the viewer in demo mode.</summary>

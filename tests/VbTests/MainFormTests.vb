@@ -216,4 +216,28 @@ Public Class MainFormTests
         Return view.Controls.OfType(Of SpreadsheetGear.Windows.Forms.WorkbookView)().Single().Controls.OfType(Of DataGridView)().Single()
     End Function
 
+    Public Sub UndoRedoAndUndoAllChangesFollowThePictureViewer()
+        form.Show()
+        Dim picture As String = Path.Combine(folder, "Picture.png")
+        Using image As New Drawing.Bitmap(4, 3)
+            image.Save(picture, Drawing.Imaging.ImageFormat.Png)
+        End Using
+        GetType(MainForm).GetMethod("OpenFile", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, New Object() {picture})
+        Application.DoEvents()
+        Dim view As Views.Picture.PictureView = Tabs.SelectedTabPage.Controls.OfType(Of Views.Picture.PictureView)().Single()
+        Dim rotate As BarItem = CType(GetType(Views.Picture.PictureView).GetField("rotateCWBarButtonItem", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(view), BarItem)
+        Assert.False(Member(Of BarItem)("UndoBarLargeButtonItem").Enabled)
+
+        rotate.PerformClick()
+        rotate.PerformClick()
+        Assert.True(Member(Of BarItem)("UndoBarLargeButtonItem").Enabled)
+        Click("UndoBarLargeButtonItem")
+        Assert.True(Member(Of BarItem)("RedoBarLargeButtonItem").Enabled)
+        Click("RedoBarLargeButtonItem")
+        Assert.False(Member(Of BarItem)("RedoBarLargeButtonItem").Enabled)
+        Click("UndoAllChangesBarButtonItem")
+        Assert.False(Tabs.SelectedTabPage.Controls.OfType(Of Views.Picture.PictureView)().Single().CanUndo)
+        Assert.False(Member(Of BarItem)("UndoBarLargeButtonItem").Enabled)
+    End Sub
+
 End Class
