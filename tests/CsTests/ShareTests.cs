@@ -5,6 +5,7 @@ using System.Linq;
 using System.Windows.Forms;
 using RaltaTec.Common;
 using RaltaTec.Views.Pdf;
+using RaltaTec.Views.Picture;
 using Xunit;
 
 namespace RaltaTec.Tests
@@ -76,6 +77,28 @@ namespace RaltaTec.Tests
 
 			Assert.Equal(new[] { "page0.png", "page1.png", "page2.png" }, Directory.GetFiles(folder).Select(Path.GetFileName).OrderBy(n => n));
 			Assert.False(File.Exists(Path.Combine(Globals.GetFvpTempPath(), "page0.png")));
+		}
+
+		[Fact]
+		public void PictureIsSharedAsAGreyJpegInDemo()
+		{
+			string picture = Path.Combine(folder + "-picture", "Colours.png");
+			Directory.CreateDirectory(Path.GetDirectoryName(picture));
+			File.Copy(Path.Combine(Data, "pictures", "Colours.png"), picture);
+			using (new StandinServer.Server(8731))
+			{
+				PictureView view = Show(new PictureView(), picture);
+				Assert.True(view.SupportsFacebook);
+				Upload(view, "user@example.com");
+			}
+
+			byte[] received = File.ReadAllBytes(Path.Combine(folder, "Colours.jpg"));
+			Assert.Equal(new byte[] { 0xFF, 0xD8 }, received.Take(2));
+			using (var image = new Bitmap(new MemoryStream(received)))
+			{
+				Color red = image.GetPixel(5, 25);
+				Assert.InRange(Math.Abs(red.R - red.B), 0, 8);
+			}
 		}
 
 		[Fact]

@@ -156,6 +156,17 @@ Public Class MainFormTests
     End Function
 
     <Fact>
+    Public Sub ShareFollowsTheSelectedViewer()
+        form.Show()
+        OpenFile("Main.cs", "class Main { }")
+        Assert.False(Member(Of BarItem)("ShareBarLargeButtonItem").Enabled)
+
+        GetType(MainForm).GetMethod("OpenFile", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, New Object() {Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data", "One.pdf")})
+        Application.DoEvents()
+        Assert.True(Member(Of BarItem)("ShareBarLargeButtonItem").Enabled)
+    End Sub
+
+    <Fact>
     Public Sub FileWithoutViewerGivesAMessage()
         form.Show()
 
