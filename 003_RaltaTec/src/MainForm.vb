@@ -123,7 +123,7 @@ Partial Public Class MainForm
                                Application.ProductName, MessageBoxButtons.YesNo, MessageBoxIcon.Information) = DialogResult.Yes Then
             ' Restart ends this instance and starts a new one, which translates its captions
             ' from source text in the chosen language.
-            Application.Restart()
+            My.Application.Restart()
         End If
     End Sub
 
@@ -179,6 +179,8 @@ Partial Public Class MainForm
 
         Bar6.Visible = LicenseManager.CurrentLicense = LicenseType.Demo
         ConnectEmptyPage(XtraTabPage1)
+        updater = New UpdateChecker()
+        updater.UpdateUri = New Uri(My.Settings.UpdateAddress)
 
         ' Files given on the command line, such as those of an associated extension, open at start.
         For Each argument As String In Environment.GetCommandLineArgs().Skip(1)
@@ -345,6 +347,8 @@ Partial Public Class MainForm
         UndoChangesBarLargeButtonItem.Enabled = UndoBarLargeButtonItem.Enabled
         RedoBarLargeButtonItem.Enabled = hasViewer AndAlso viewer.CanRedo
         RedoBarLargeButtonItem3.Enabled = RedoBarLargeButtonItem.Enabled
+        SendBarButtonItem.Enabled = hasViewer AndAlso Not String.IsNullOrEmpty(viewer.OpenFilePath)
+        ZipBarLargeButtonItem.Enabled = SendBarButtonItem.Enabled
 
         Dim statusVisibility As BarItemVisibility = If(hasViewer, BarItemVisibility.Always, BarItemVisibility.Never)
         SizeBarStaticItem.Visibility = statusVisibility
@@ -544,6 +548,118 @@ Partial Public Class MainForm
 
     Private Sub CloseDemoNoticeBarButtonItem_ItemClick(ByVal sender As Object, ByVal e As ItemClickEventArgs) Handles CloseDemoNoticeBarButtonItem.ItemClick
         Bar6.Visible = False
+    End Sub
+
+    Private Sub AboutBarButtonItem_ItemClick(ByVal sender As Object, ByVal e As ItemClickEventArgs) Handles AboutBarButtonItem.ItemClick
+        Using form As New AboutForm()
+            form.ShowDialog(Me)
+        End Using
+    End Sub
+
+    Private Sub MailSettingsBarButtonItem_ItemClick(ByVal sender As Object, ByVal e As ItemClickEventArgs) Handles MailSettingsBarButtonItem.ItemClick
+        Using form As New MailSettingsForm()
+            form.ShowDialog(Me)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' The mail settings come first while any is missing; cancelling them sends nothing.
+    ''' </summary>
+    Private Sub SendBarButtonItem_ItemClick(ByVal sender As Object, ByVal e As ItemClickEventArgs) Handles SendBarButtonItem.ItemClick
+        If Not MailSending.AllMailSettingsDefined Then
+            Using settingsForm As New MailSettingsForm()
+                If settingsForm.ShowDialog(Me) <> DialogResult.OK Then Return
+            End Using
+        End If
+        Using form As New SendFilesForm()
+            form.AttachmentPath = SelectedViewer().OpenFilePath
+            form.ShowDialog(Me)
+        End Using
+    End Sub
+
+    Private Sub ZipBarLargeButtonItem_ItemClick(ByVal sender As Object, ByVal e As ItemClickEventArgs) Handles ZipBarLargeButtonItem.ItemClick
+        Using form As New ArchiveForm()
+            form.AttachmentPath = SelectedViewer().OpenFilePath
+            form.ShowDialog(Me)
+        End Using
+    End Sub
+
+    Private Sub SettingsBarButtonItem_ItemClick(ByVal sender As Object, ByVal e As ItemClickEventArgs) Handles SettingsBarButtonItem.ItemClick, SettingsBarLargeButtonItem.ItemClick, VisualizationsBarButtonItem.ItemClick
+        Using form As New SettingsForm()
+            form.ShowDialog(Me)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' The dialog answers OK only when the user accepts the restart for the new language.
+    ''' </summary>
+    Private Sub LanguageBarButtonItem_ItemClick(ByVal sender As Object, ByVal e As ItemClickEventArgs) Handles LanguageBarButtonItem.ItemClick
+        Using form As New LanguageSelectionForm()
+            If form.ShowDialog(Me) = DialogResult.OK Then My.Application.Restart()
+        End Using
+    End Sub
+
+    Private Sub RegisterBarButtonItem_ItemClick(ByVal sender As Object, ByVal e As ItemClickEventArgs) Handles RegisterBarButtonItem.ItemClick, RegisterBarLargeButtonItem.ItemClick
+        ShowRegistration(False)
+    End Sub
+
+    ''' <summary>
+    ''' The demo bar's items open the purchase page along with the dialog.
+    ''' </summary>
+    Private Sub RegisterNowBarButtonItem2_ItemClick(ByVal sender As Object, ByVal e As ItemClickEventArgs) Handles RegisterNowBarButtonItem2.ItemClick, RegisterDemoBarButtonItem2.ItemClick
+        ShowRegistration(True)
+    End Sub
+
+    ''' <summary>
+    ''' After a key is activated the demo bar follows the licence, and the plug-ins are installed
+    ''' when the user asked for them.
+    ''' </summary>
+    Private Sub ShowRegistration(ByVal autoLoadRegURL As Boolean)
+        Dim shouldInstallPlugins As Boolean
+        Using form As New RegistrationForm()
+            form.AutoLoadRegURL = autoLoadRegURL
+            If form.ShowDialog(Me) <> DialogResult.OK Then Return
+            shouldInstallPlugins = form.ShouldInstallPlugins
+        End Using
+        Bar6.Visible = LicenseManager.CurrentLicense = LicenseType.Demo
+        If shouldInstallPlugins Then InstallAllPluginsBarButtonItem.PerformClick()
+    End Sub
+
+    Private Sub ClearLicenseBarButtonItem_ItemClick(ByVal sender As Object, ByVal e As ItemClickEventArgs) Handles ClearLicenseBarButtonItem.ItemClick
+        LicenseManager.ClearLicenseKey()
+        LicenseManager.Refresh()
+        LicenseManager.CheckLicense()
+        Bar6.Visible = LicenseManager.CurrentLicense = LicenseType.Demo
+    End Sub
+
+    Private Sub SupportBarButtonItem_ItemClick(ByVal sender As Object, ByVal e As ItemClickEventArgs) Handles SupportBarButtonItem.ItemClick
+        Process.Start(My.Settings.SupportAddress)
+    End Sub
+
+    Private Sub UpdateBarButtonItem_ItemClick(ByVal sender As Object, ByVal e As ItemClickEventArgs) Handles UpdateBarButtonItem.ItemClick
+        updater.CheckForUpdate()
+    End Sub
+
+    ''' <summary>
+    ''' UpdateForm downloads and starts the new version; without one the user is told so, and a
+    ''' failed check shows its error.
+    ''' </summary>
+    Private Sub updater_UpdateComplete(ByVal sender As Object, ByVal e As UpdateCompleteEventArgs) Handles updater.UpdateComplete
+        If e.UpdateFound Then
+            Using form As New UpdateForm()
+                form.ShowDialog(e)
+            End Using
+        ElseIf e.Error IsNot Nothing Then
+            XtraMessageBox.Show(e.Error.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        Else
+            XtraMessageBox.Show(Translator.MainInstance.TranslateString("You are using the latest version."), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End If
+    End Sub
+
+    Private Sub InstallAllPluginsBarButtonItem_ItemClick(ByVal sender As Object, ByVal e As ItemClickEventArgs) Handles InstallAllPluginsBarButtonItem.ItemClick
+        Using form As New PluginsInstallForm()
+            form.ShowDialog(Me)
+        End Using
     End Sub
 
 #End Region

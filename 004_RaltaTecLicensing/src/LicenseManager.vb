@@ -47,6 +47,14 @@ Public NotInheritable Class LicenseManager
     End Property
 
     ''' <summary>
+    ''' Removes the stored key from the settings; Refresh and CheckLicense then give Demo.
+    ''' </summary>
+    Public Shared Sub ClearLicenseKey()
+        My.Settings.LicenseKey = String.Empty
+        My.Settings.Save()
+    End Sub
+
+    ''' <summary>
     ''' Takes the stored key from the settings. The licence itself changes only at the next
     ''' CheckLicense.
     ''' </summary>

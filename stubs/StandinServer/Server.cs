@@ -2,6 +2,7 @@
 // request to the handler registered for the longest matching path prefix.
 using System;
 using System.Collections.Generic;
+using System.Configuration;
 using System.Net;
 using System.Text;
 using System.Threading;
@@ -19,12 +20,20 @@ namespace StandinServer {
 		/// </summary>
 		public Server(int port) {
 			handlers[LicenceService.PathPrefix] = LicenceService.Handle;
+			handlers[Downloads.UpdateAnswerPath] = context => Reply(context, 200, "text/plain", UpdateAnswer);
+			handlers[Downloads.UpdatesPrefix] = context => Downloads.HandleFile(context, "updates");
+			handlers[Downloads.PluginsPrefix] = context => Downloads.HandleFile(context, "plugins");
 
 			listener.Prefixes.Add(string.Format("http://127.0.0.1:{0}/", port));
 			listener.Start();
 			thread = new Thread(Run) { IsBackground = true, Name = "StandinServer" };
 			thread.Start();
 		}
+
+		/// <summary>
+		/// The update server's answer, "version|address of the update file".
+		/// </summary>
+		public string UpdateAnswer { get; set; } = ConfigurationManager.AppSettings["UpdateAnswer"];
 
 		/// <summary>
 		/// How many requests have been handed to a registered handler so far.

@@ -82,6 +82,23 @@ Partial Class MyApplication
 		End Try
 	End Sub
 
+	''' <summary>
+	''' Mono's Application.Restart starts the new instance and lets this one end at once, and a
+	''' host that waits for this process, such as xvfb-run, then takes the display away from the
+	''' new one. So the new instance starts once this one has shut down, and this one waits for it.
+	''' </summary>
+	Friend Sub Restart()
+		restartRequested = True
+		Global.System.Windows.Forms.Application.Exit()
+	End Sub
+
+	Private restartRequested As Boolean
+
+	Protected Overrides Sub OnShutdown()
+		MyBase.OnShutdown()
+		If restartRequested Then Process.Start("mono", String.Join(" ", Environment.GetCommandLineArgs().Select(Function(argument) """" & argument & """"))).WaitForExit()
+	End Sub
+
 	Private Sub MyApplication_UnhandledException(ByVal sender As Object, ByVal e As Microsoft.VisualBasic.ApplicationServices.UnhandledExceptionEventArgs) Handles Me.UnhandledException
 		Try
 			My.Application.HideSplashScreen()

@@ -140,16 +140,31 @@ Namespace My
             End Set
         End Property
         
-        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1:8731/plugins/")>  _
-        Public Property PluginsDownloadAddress() As String
+        Public ReadOnly Property PluginsDownloadAddress() As String
             Get
                 Return CType(Me("PluginsDownloadAddress"),String)
             End Get
-            Set
-                Me("PluginsDownloadAddress") = value
-            End Set
+        End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1:8731/update")>  _
+        Public ReadOnly Property UpdateAddress() As String
+            Get
+                Return CType(Me("UpdateAddress"),String)
+            End Get
+        End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1:8731/support/")>  _
+        Public ReadOnly Property SupportAddress() As String
+            Get
+                Return CType(Me("SupportAddress"),String)
+            End Get
         End Property
     End Class
 End Namespace
