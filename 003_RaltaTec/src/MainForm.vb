@@ -633,7 +633,8 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub SupportBarButtonItem_ItemClick(ByVal sender As Object, ByVal e As ItemClickEventArgs) Handles SupportBarButtonItem.ItemClick
-        Process.Start(My.Settings.SupportAddress)
+        ' Mono 6 no longer hands an address to xdg-open through Process.Start, so it is handed on here.
+        If Type.GetType("Mono.Runtime") Is Nothing Then Process.Start(My.Settings.SupportAddress) Else Process.Start("xdg-open", My.Settings.SupportAddress)
     End Sub
 
     Private Sub UpdateBarButtonItem_ItemClick(ByVal sender As Object, ByVal e As ItemClickEventArgs) Handles UpdateBarButtonItem.ItemClick

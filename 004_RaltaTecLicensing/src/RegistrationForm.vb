@@ -184,6 +184,8 @@ Public Class RegistrationForm
         ' With shell execute, the .NET Framework default, a URL as FileName opens in the default
         ' browser.
         regURLProcess.StartInfo.FileName = regURL
+        ' Mono 6 no longer hands an address to xdg-open itself, so it is handed on here.
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then regURLProcess.StartInfo = New ProcessStartInfo("xdg-open", regURL)
         regURLProcess.Start()
     End Sub
 
