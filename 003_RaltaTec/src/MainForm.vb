@@ -650,6 +650,12 @@ Partial Public Class MainForm
             Using form As New UpdateForm()
                 form.ShowDialog(e)
             End Using
+            ' UpdateForm's Application.Exit closes this window too, and Mono then posts its quit
+            ' message to the closed window, where it is lost; without the window it reaches the loop.
+            If IsDisposed Then
+                My.Application.ApplicationContext.MainForm = Nothing
+                Application.Exit()
+            End If
         ElseIf e.Error IsNot Nothing Then
             XtraMessageBox.Show(e.Error.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Else

@@ -85,18 +85,23 @@ Partial Class MyApplication
 	''' <summary>
 	''' Mono's Application.Restart starts the new instance and lets this one end at once, and a
 	''' host that waits for this process, such as xvfb-run, then takes the display away from the
-	''' new one. So the new instance starts once this one has shut down, and this one waits for it.
+	''' new one; its Application.Exit also leaves the message loop running under Mono. So the main
+	''' window is closed, the new instance starts once this one has shut down, and this one waits
+	''' for it.
 	''' </summary>
 	Friend Sub Restart()
 		restartRequested = True
-		Global.System.Windows.Forms.Application.Exit()
+		MainForm.Close()
 	End Sub
 
 	Private restartRequested As Boolean
 
 	Protected Overrides Sub OnShutdown()
 		MyBase.OnShutdown()
-		If restartRequested Then Process.Start("mono", String.Join(" ", Environment.GetCommandLineArgs().Select(Function(argument) """" & argument & """"))).WaitForExit()
+		If Not restartRequested Then Return
+		' Lets the closed window leave the screen before this process waits.
+		Global.System.Windows.Forms.Application.DoEvents()
+		Process.Start("mono", String.Join(" ", Environment.GetCommandLineArgs().Select(Function(argument) """" & argument & """"))).WaitForExit()
 	End Sub
 
 	Private Sub MyApplication_UnhandledException(ByVal sender As Object, ByVal e As Microsoft.VisualBasic.ApplicationServices.UnhandledExceptionEventArgs) Handles Me.UnhandledException
