@@ -163,16 +163,7 @@ Public Class DialogsTests
                     settings(pair.Split("|"c)(0)) = pair.Split("|"c)(1)
                 Next
                 settings("SmtpPort") = port
-                Dim deadline As Date = Date.Now.AddSeconds(20)
-                While Date.Now < deadline
-                    Try
-                        Using client As New TcpClient("127.0.0.1", port)
-                        End Using
-                        Exit While
-                    Catch ex As SocketException
-                        Threading.Thread.Sleep(200)
-                    End Try
-                End While
+                WaitForServer(port)
                 Dim mainFile As String = OpenFile("Main.cs", "class Main { }")
                 Dim second As String = Path.Combine(folder, "notes.txt")
                 File.WriteAllText(second, "two")
@@ -350,4 +341,80 @@ Public Class DialogsTests
         Assert.Contains("ConnectFailure", Messages(Sub() Click("UpdateBarButtonItem"), 1).Single())
     End Sub
 
+    Private Shared Sub WaitForServer(ByVal port As Integer)
+        Dim deadline As Date = Date.Now.AddSeconds(20)
+        While Date.Now < deadline
+            Try
+                Using client As New TcpClient("127.0.0.1", port)
+                End Using
+                Return
+            Catch ex As SocketException
+                Threading.Thread.Sleep(200)
+            End Try
+        End While
+    End Sub
+
+    ''' <summary>
+    ''' Runs Install All Plug-ins until its first message, then closes the form; returns the
+    ''' messages and whether every plug-in was checked at that time.
+    ''' </summary>
+    Private Function InstallPlugins(ByRef allChecked As Boolean) As List(Of String)
+        Dim texts As New List(Of String)
+        Dim checkedAll As Boolean
+        Answer(Sub() Click("InstallAllPluginsBarButtonItem"), Sub(dialog)
+                                                                  If TypeOf dialog Is PluginsInstallForm Then Return
+                                                                  texts.Add(MessageOf(dialog))
+                                                                  dialog.Close()
+                                                                  Dim install As PluginsInstallForm = Application.OpenForms.OfType(Of PluginsInstallForm)().SingleOrDefault()
+                                                                  If install Is Nothing Then Return
+                                                                  Dim list As CheckedListBox = Field(Of CheckedListBox)(install, "CheckedListBoxControl1")
+                                                                  checkedAll = list.Items.Count > 0 AndAlso list.CheckedItems.Count = list.Items.Count
+                                                                  install.Close()
+                                                              End Sub)
+        allChecked = checkedAll
+        Return texts
+    End Function
+
+    <Fact>
+    Public Sub InstallAllPluginsDownloadsAndInstallsEveryMissingPlugin()
+        Dim folders = PluginsManager.GetPlugins().Select(Function(plugin) Path.Combine(Application.StartupPath, plugin.Name)).ToList()
+        Dim info As New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "StandinServer.exe") & """")
+        info.UseShellExecute = False
+        info.RedirectStandardOutput = True
+        Using server As Process = Process.Start(info)
+            Try
+                WaitForServer(8731)
+                Dim allChecked As Boolean
+
+                Dim texts = InstallPlugins(allChecked)
+
+                Assert.Equal({"All plugins have been downloaded and installed successfully."}, texts.ToArray())
+                Assert.True(allChecked)
+                Assert.Contains(Path.Combine(Application.StartupPath, "Wpd"), folders)
+                Assert.All(folders, Sub(folder) Assert.True(Directory.Exists(folder)))
+            Finally
+                server.Kill()
+                folders.ForEach(Sub(folder) If Directory.Exists(folder) Then Directory.Delete(folder, True))
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub InstallAllPluginsShowsTheDownloadErrorWhenTheServerIsDown()
+        Dim allChecked As Boolean
+
+        Dim texts = InstallPlugins(allChecked)
+
+        Assert.Equal("Plug-in download error.", texts(0))
+        Assert.False(allChecked)
+    End Sub
+
+End Class
+
+''' <summary>
+''' A viewer that needs the Wpd plug-in, so that the plug-ins the viewers name include it.
+''' </summary>
+<Common.SupportedExtensions("rtwpd|Plug-in test file"), Common.RequiredPlugin("Wpd")>
+Public Class PluginNeedingView
+    Inherits Common.Viewer
 End Class
