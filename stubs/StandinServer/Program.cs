@@ -1,5 +1,5 @@
 // Stand-in for the servers RaltaTec talks to: the licence server, the update and plug-in download
-// servers, the Facebook server and the SMTP server. It answers on 127.0.0.1 only; the licence
+// servers and the Facebook server (mail goes to aiosmtpd). It answers on 127.0.0.1 only; the licence
 // service always refuses.
 // Usage: mono StandinServer.exe [port [facebook-upload-folder]]   (port defaults to 8731; runs until
 // the process is ended)
