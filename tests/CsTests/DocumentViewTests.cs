@@ -47,11 +47,13 @@ namespace RaltaTec.Tests
 		List<Form> Answer(Action action, string answer = null)
 		{
 			var shown = new List<Form>();
+			// Forms left open before, such as another test's printing status, are not this action's.
+			Form[] before = Application.OpenForms.Cast<Form>().ToArray();
 			using (var timer = new Timer { Interval = 200 })
 			{
 				timer.Tick += (s, e) =>
 				{
-					foreach (Form dialog in Application.OpenForms.Cast<Form>().Except(windows).ToArray())
+					foreach (Form dialog in Application.OpenForms.Cast<Form>().Except(windows).Except(before).ToArray())
 					{
 						shown.Add(dialog);
 						TextBox text = dialog.Controls.OfType<TextBox>().FirstOrDefault();
