@@ -66,7 +66,9 @@ namespace RaltaTec.Tests
 		// Runs the action while a timer hands every dialog it opens to answer, which closes it.
 		List<Form> Answer(Action action, Action<Form> answer)
 		{
-			var shown = new List<Form>();
+			// Forms left open before, such as another test's printing status, are not this action's.
+			var shown = Application.OpenForms.Cast<Form>().ToList();
+			int before = shown.Count;
 			using (var timer = new Timer { Interval = 200 })
 			{
 				timer.Tick += (s, e) =>
@@ -80,7 +82,7 @@ namespace RaltaTec.Tests
 				timer.Start();
 				action();
 			}
-			return shown;
+			return shown.Skip(before).ToList();
 		}
 
 		static IEnumerable<Control> AllControls(Control parent)
@@ -200,8 +202,9 @@ namespace RaltaTec.Tests
 		public void FindSelectsTheNextMatchingCell()
 		{
 			ExcelView4 view = Open("Prices.xlsx");
+			Form[] before = Application.OpenForms.Cast<Form>().ToArray();
 			view.Find();
-			Form find = Application.OpenForms.Cast<Form>().Single(f => f != window);
+			Form find = Application.OpenForms.Cast<Form>().Except(before).Single();
 			AllControls(find).OfType<TextBox>().Single().Text = "p";
 
 			Button next = AllControls(find).OfType<Button>().Single();

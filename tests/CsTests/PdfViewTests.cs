@@ -53,11 +53,13 @@ namespace RaltaTec.Tests
 		List<string> Answering(Action action, Action<Form> answer)
 		{
 			var texts = new List<string>();
+			// Forms left open before, such as another test's printing status, are not this action's.
+			Form[] before = Application.OpenForms.Cast<Form>().ToArray();
 			using (var timer = new Timer { Interval = 300 })
 			{
 				timer.Tick += (s, e) =>
 				{
-					foreach (Form dialog in Application.OpenForms.Cast<Form>().Where(f => f != host).ToArray())
+					foreach (Form dialog in Application.OpenForms.Cast<Form>().Where(f => f != host).Except(before).ToArray())
 					{
 						texts.AddRange(AllControls(dialog).OfType<Label>().Select(l => l.Text));
 						answer(dialog);
