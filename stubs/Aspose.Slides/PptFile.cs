@@ -93,7 +93,6 @@ namespace Aspose.Slides
 						writer.Write(presentation.Pictures[i].Data);
 					}
 				}
-				target.Commit();
 			}
 		}
 

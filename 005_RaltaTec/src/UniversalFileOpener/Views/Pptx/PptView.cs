@@ -551,7 +551,6 @@ namespace UniversalFileOpener.Views.Pptx
             // The slide is looked up from the item's list position, which relies on list order
             // matching slide order.
             Aspose.Slides.Slide slide = currentPresentation.GetSlideByPosition(slideItem.Index + 1);
-            imageZoom1.LoadImage(slide.GetThumbnail(1, 1));
             // In the demo, picking any slide after the first shows the nag screen.
             if (RaltaTec.Licensing.LicenseManager.CurrentLicense == LicenseType.Demo && slideItem.Index > 0)
             {
@@ -598,7 +597,6 @@ namespace UniversalFileOpener.Views.Pptx
                 string tempfile = Path.Combine(folder, string.Format("page{0}.png", pos));
                 files.Add(tempfile);
                 img.Save(tempfile, ImageFormat.Png);
-                listView1.Items.Add(new ListViewItem(string.Empty, imageindex++));
             }
             // The temporary files are deleted only after UploadFiles returns. If it throws, they
             // stay in the folder.
