@@ -43,6 +43,7 @@ namespace RaltaTec.Tests
 		public void Dispose()
 		{
 			host.Dispose();
+			Directory.Delete(folder, true);
 		}
 
 		string Copy(string name)
