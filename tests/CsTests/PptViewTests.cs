@@ -25,6 +25,8 @@ namespace RaltaTec.Tests
 				listView1.FocusedItem = listView1.Items[index];
 				ViewSlide(listView1.Items[index]);
 			}
+			public void StartDialogsIn(string folder) =>
+				openFileDialog1.InitialDirectory = saveFileDialog1.InitialDirectory = saveFileDialog2.InitialDirectory = folder;
 			public void Delete() => DeleteSlide();
 			public void Export() => ExportSlide();
 		}
@@ -36,6 +38,8 @@ namespace RaltaTec.Tests
 		public PptViewTests()
 		{
 			Directory.CreateDirectory(folder);
+			// The file dialogs would start where the last one was left, a folder that is gone by then.
+			view.StartDialogsIn(folder);
 			host.Controls.Add(view);
 			host.Show();
 		}
