@@ -38,7 +38,7 @@ namespace RaltaTec.Tests
 		public PptViewTests()
 		{
 			Directory.CreateDirectory(folder);
-			// The file dialogs would start where the last one was left, a folder that is gone by then.
+			// The file dialogs would otherwise start where the last one was left.
 			view.StartDialogsIn(folder);
 			host.Controls.Add(view);
 			host.Show();
@@ -47,7 +47,6 @@ namespace RaltaTec.Tests
 		public void Dispose()
 		{
 			host.Dispose();
-			Directory.Delete(folder, true);
 		}
 
 		string Copy(string name)
