@@ -176,7 +176,11 @@ namespace SpreadsheetGear
             if (string.IsNullOrEmpty(text)) line.RemoveCell(cell);
             else if (text.StartsWith("=") && text.Length > 1) cell.SetCellFormula(text.Substring(1));
             else if (double.TryParse(text, NumberStyles.Float, CultureInfo.CurrentCulture, out number)) cell.SetCellValue(number);
-            else cell.SetCellValue(text);
+            else
+            {
+                cell.SetBlank(); // text stored inline in the cell (as openpyxl writes it) would stay in place of the new value
+                cell.SetCellValue(text);
+            }
         }
 
         /// <summary>The cell's value as shown, formulas calculated.</summary>
@@ -207,7 +211,15 @@ namespace SpreadsheetGear
         /// <summary>The cell's fill colour, or empty when it has no solid fill.</summary>
         internal Color FillColor(ICellStyle style)
         {
-            byte[] rgb = style.FillPattern == FillPattern.SolidForeground ? style.FillForegroundColorColor?.RGB : null;
+            byte[] rgb;
+            try
+            {
+                rgb = style.FillPattern == FillPattern.SolidForeground ? style.FillForegroundColorColor?.RGB : null;
+            }
+            catch (InvalidOperationException)
+            {
+                return Color.Empty; // NPOI throws on a fill without a pattern type (openpyxl writes one), which is no fill
+            }
             return rgb == null || rgb.Length < 3 ? Color.Empty : Color.FromArgb(rgb[0], rgb[1], rgb[2]);
         }
     }

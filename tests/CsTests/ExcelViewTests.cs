@@ -180,6 +180,22 @@ namespace RaltaTec.Tests
 			Assert.Equal("4", Cell(view, "B", 2));
 		}
 
+		// Budget.xlsx is written by openpyxl: its default fill has no pattern type and its text is stored inline.
+		[Fact]
+		public void WorkbookOfAnotherProgramIsDrawnAndItsInlineTextTakesEdits()
+		{
+			ExcelView4 view = Open("Budget.xlsx");
+			Assert.Equal("Banana", Cell(view, "A", 2));
+
+			Type(view, "A", 2, "Mango");
+			Assert.Equal("Mango", Cell(view, "A", 2));
+			view.Undo();
+			Assert.Equal("Banana", Cell(view, "A", 2));
+			view.Redo();
+			view.Save();
+			Assert.Equal("Mango", Cell(Open("Budget.xlsx", false), "A", 2));
+		}
+
 		[Fact]
 		public void CopiedRangeIsPastedElsewhere()
 		{
