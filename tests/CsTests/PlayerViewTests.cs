@@ -1,5 +1,6 @@
 using System;
 using System.Diagnostics;
+using System.Drawing;
 using System.IO;
 using System.Linq;
 using System.Reflection;
@@ -71,6 +72,22 @@ namespace RaltaTec.Tests
 			Assert.True(PumpUntil(() => Field<SkinButton>(view, "playButton").Visible));
 			Assert.Equal("00:00:00", Text(view, "currentTimeLabel"));
 			Assert.Equal("00:00:00", Text(view, "durationTimeLabel"));
+		}
+
+		// The labels are 13 pixels high: in a font too tall for them Mono draws no text at all.
+		[Fact]
+		public void TimeLabelsDrawTheirText()
+		{
+			PlayerView view = Show(new PlayerView(), Path.Combine(Data, "Clip.mp4"));
+			foreach (string name in new[] { "currentTimeLabel", "durationTimeLabel", "systemTimeLabel" })
+			{
+				Label label = Field<Label>(view, name);
+				using (var image = new Bitmap(label.Width, label.Height))
+				{
+					label.DrawToBitmap(image, new Rectangle(Point.Empty, label.Size));
+					Assert.Contains(label.ForeColor.ToArgb(), from x in Enumerable.Range(0, image.Width) from y in Enumerable.Range(0, image.Height) select image.GetPixel(x, y).ToArgb());
+				}
+			}
 		}
 
 		[Fact]
