@@ -89,6 +89,7 @@ Partial Public Class MainForm
         ResetZoomBarButtonItem.Caption = Translator.MainInstance.TranslateString(ResetZoomBarButtonItem.Caption)
         ResetZoomBarButtonItem3.Caption = Translator.MainInstance.TranslateString(ResetZoomBarButtonItem3.Caption)
         RegisterDemoBarButtonItem2.Caption = Translator.MainInstance.TranslateString(RegisterDemoBarButtonItem2.Caption)
+        demoBarCaption = RegisterDemoBarButtonItem2.Caption
         RegisterNowBarButtonItem2.Caption = Translator.MainInstance.TranslateString(RegisterNowBarButtonItem2.Caption)
         SettingsBarButtonItem.Caption = Translator.MainInstance.TranslateString(SettingsBarButtonItem.Caption)
         LanguageBarSubItem.Caption = Translator.MainInstance.TranslateString(LanguageBarSubItem.Caption)
@@ -306,6 +307,9 @@ Partial Public Class MainForm
         UpdateViewerCommands()
     End Sub
 
+    ' The demo bar's own caption, translated, for a page whose viewer gives no demo text.
+    Private demoBarCaption As String
+
     ''' <summary>
     ''' The commands, the status bar and the demo bar follow the viewer of the selected page.
     ''' </summary>
@@ -369,6 +373,8 @@ Partial Public Class MainForm
 
         If hasViewer AndAlso Not String.IsNullOrEmpty(viewer.DemoBarText) Then
             RegisterDemoBarButtonItem2.Caption = Translator.MainInstance.TranslateString(viewer.DemoBarText)
+        Else
+            RegisterDemoBarButtonItem2.Caption = demoBarCaption
         End If
     End Sub
 

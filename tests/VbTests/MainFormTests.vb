@@ -100,6 +100,9 @@ Public Class MainFormTests
         Assert.Equal(200, Editor.Document.TextContent.Length)
         Assert.True(Editor.IsReadOnly)
         Assert.Equal("File Name: Main.cs", Member(Of BarStaticItem)("FileNameBarStaticItem").Caption)
+
+        Click("NewTabBarButtonItem")
+        Assert.Equal("You are using the DEMO version of RaltaTec - please register now to unlock all program features.", Member(Of BarButtonItem)("RegisterDemoBarButtonItem2").Caption)
     End Sub
 
     <Fact>
