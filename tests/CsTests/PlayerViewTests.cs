@@ -150,11 +150,13 @@ namespace RaltaTec.Tests
 			File.WriteAllText(path, "not a video");
 			PlayerView view = Show(new PlayerView(), path);
 
+			// The engine's thread shows and closes the message: a form list it changes while it is read is asked again.
+			Func<Func<bool>, Func<bool>> formsRead = condition => () => { try { return condition(); } catch (InvalidOperationException) { return false; } };
 			Form message = null;
-			Assert.True(PumpUntil(() => (message = Application.OpenForms.Cast<Form>().FirstOrDefault(
-				form => form.Controls.OfType<Label>().Any(label => label.Text == "Player error."))) != null));
+			Assert.True(PumpUntil(formsRead(() => (message = Application.OpenForms.Cast<Form>().FirstOrDefault(
+				form => form.Controls.OfType<Label>().Any(label => label.Text == "Player error."))) != null)));
 			message.BeginInvoke((Action)message.Close);
-			Assert.True(PumpUntil(() => !Application.OpenForms.Cast<Form>().Contains(message)));
+			Assert.True(PumpUntil(formsRead(() => !Application.OpenForms.Cast<Form>().Contains(message))));
 		}
 
 		[Fact]
