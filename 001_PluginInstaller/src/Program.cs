@@ -23,8 +23,10 @@ namespace PluginInstaller
 					for (int i = 0; i < array2.Length; i++)
 					{
 						string file = array2[i];
-						SevenZipExtractor sevenZipExtractor = new SevenZipExtractor(file, InArchiveFormat.SevenZip);
-						sevenZipExtractor.ExtractArchive(text);
+						using (SevenZipExtractor sevenZipExtractor = new SevenZipExtractor(file, InArchiveFormat.SevenZip))
+						{
+							sevenZipExtractor.ExtractArchive(text);
+						}
 					}
 				}
 			}

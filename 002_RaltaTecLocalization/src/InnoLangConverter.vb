@@ -47,7 +47,7 @@ Public Class InnoLangConverter
             Return New CultureInfo("zh-CN")
         End If
         If (innoLanguage.ToLower() = "chinesetrad") Then
-            Return New CultureInfo("zh-CN")
+            Return New CultureInfo("zh-TW")
         End If
 
         'return the netFramework culture

@@ -52,20 +52,25 @@ Public Class AssociationManager
         ByVal application As String)
         'See FileAssociator class for more details
 
-        Registry.ClassesRoot.CreateSubKey(extension).SetValue("", progID)
+        Using extensionKey As RegistryKey = Registry.ClassesRoot.CreateSubKey(extension)
+            extensionKey.SetValue("", progID)
+        End Using
         If (progID IsNot Nothing) AndAlso (progID.Length > 0) Then
             Using key As RegistryKey = Registry.ClassesRoot.CreateSubKey(progID)
                 If (description IsNot Nothing) Then
                     key.SetValue("", description)
                 End If
                 If (icon IsNot Nothing) Then
-                    key.CreateSubKey("DefaultIcon").SetValue("", icon)
+                    Using iconKey As RegistryKey = key.CreateSubKey("DefaultIcon")
+                        iconKey.SetValue("", icon)
+                    End Using
                 End If
                 If (application IsNot Nothing) Then
-                    ' Quoting %1 keeps a path with spaces as one argument, giving for example
-                    ' viewer.exe "%1".
-                    key.CreateSubKey("Shell\Open\Command") _
-                                 .SetValue("", application & " ""%1""")
+                    ' Quoting the program and %1 keeps each path with spaces as one, giving for
+                    ' example "C:\Program Files\viewer.exe" "%1".
+                    Using commandKey As RegistryKey = key.CreateSubKey("Shell\Open\Command")
+                        commandKey.SetValue("", """" & application & """ ""%1""")
+                    End Using
                 End If
             End Using
         End If
@@ -75,7 +80,9 @@ Public Class AssociationManager
     ''' Any existing key counts, even one with no default value or one owned by another program.
     ''' </summary>
     Public Shared Function IsAssociated(ByVal extension As String) As Boolean
-        Return Registry.ClassesRoot.OpenSubKey(extension) IsNot Nothing
+        Using key As RegistryKey = Registry.ClassesRoot.OpenSubKey(extension)
+            Return key IsNot Nothing
+        End Using
     End Function
 
     Private Shared Function ToShortPathName(ByVal longName As String) As String

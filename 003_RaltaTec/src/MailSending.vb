@@ -39,7 +39,13 @@ Public Class MailSending
         Next
 
 
-        client.Send(message)
+        Try
+            client.Send(message)
+        Finally
+            message.Attachments.Dispose()
+            message.Dispose()
+            client.Dispose()
+        End Try
 
         client = Nothing
         message = Nothing

@@ -22,6 +22,7 @@ Public Class PluginsInstallForm
 
     Private Sub PluginsInstallForm_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
         BackgroundWorker1.CancelAsync()
+        wc.CancelAsync()
     End Sub
 
     Private Sub PluginsInstallForm_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
@@ -91,6 +92,7 @@ Public Class PluginsInstallForm
             installerProcess.StartInfo = psi
             installerProcess.Start()
             installerProcess.WaitForExit()
+            installerProcess.Dispose()
 
             For Each filePath In DownloadedFileNames
                 IO.File.Delete(filePath)

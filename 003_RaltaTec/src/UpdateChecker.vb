@@ -16,7 +16,7 @@ Public Class UpdateChecker
     ''' </summary>
     Public Sub New()
         updateClient = New WebClient()
-        updateUriValue = New Uri("http://updates.example/downloads/raltatec/updates/update.php")
+        updateUriValue = New Uri("https://updates.example/downloads/raltatec/updates/update.php")
     End Sub
 
     ''' <summary>

@@ -31,7 +31,7 @@ Public Class UpdateForm
         End If
 
         LabelControl1.Text = Translator.MainInstance.TranslateString("Downloading update...")
-        UpdateSavePath = IO.Path.ChangeExtension(IO.Path.GetTempFileName(), IO.Path.GetExtension(updateInfo.UpdateUri.ToString()))
+        UpdateSavePath = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.ChangeExtension(IO.Path.GetRandomFileName(), IO.Path.GetExtension(updateInfo.UpdateUri.ToString())))
         wc.DownloadFileAsync(updateInfo.UpdateUri, UpdateSavePath)
     End Sub
 

@@ -1,5 +1,6 @@
 // Stand-in for SevenZipSharp (SevenZipBase, SevenZipExtractor, SevenZipCompressor): the members
 // this program calls, done by SharpCompress instead of the native 7z library.
+using System;
 using System.IO;
 using SharpCompress.Archives;
 using SharpCompress.Common;
@@ -22,7 +23,7 @@ namespace SevenZip
 		}
 	}
 
-	public class SevenZipExtractor : SevenZipBase
+	public class SevenZipExtractor : SevenZipBase, IDisposable
 	{
 		readonly string archiveFullName;
 
@@ -44,6 +45,11 @@ namespace SevenZip
 						entry.WriteToDirectory(directory, new ExtractionOptions { ExtractFullPath = true, Overwrite = true });
 				}
 			}
+		}
+
+		/// <summary>Nothing stays open here: ExtractArchive opens and closes the archive itself.</summary>
+		public void Dispose()
+		{
 		}
 	}
 

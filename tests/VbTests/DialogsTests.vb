@@ -409,6 +409,24 @@ Public Class DialogsTests
         Assert.False(allChecked)
     End Sub
 
+    <Fact>
+    Public Sub ClosingInstallAllPluginsCancelsTheRunningDownload()
+        ' A server that takes the request and never answers, so the download still runs when the window closes.
+        Dim listener As New TcpListener(Net.IPAddress.Loopback, 8731)
+        listener.Start()
+        Try
+            Dim texts As New List(Of String)
+            Answer(Sub() Click("InstallAllPluginsBarButtonItem"), Sub(dialog)
+                                                                      If TypeOf dialog IsNot PluginsInstallForm Then texts.Add(MessageOf(dialog))
+                                                                      dialog.Close()
+                                                                  End Sub, 2)
+
+            Assert.Equal({"Plug-in download error."}, texts.ToArray())
+        Finally
+            listener.Stop()
+        End Try
+    End Sub
+
 End Class
 
 ''' <summary>

@@ -62,6 +62,7 @@ Public Class LocalizationTests
         Assert.Equal("de", InnoLangConverter.ConvertLanguageNameToCultureInfo("german").Name)
         Assert.Equal("pt-BR", InnoLangConverter.ConvertLanguageNameToCultureInfo("bp").Name)
         Assert.Equal("zh-CN", InnoLangConverter.ConvertLanguageNameToCultureInfo("ch").Name)
+        Assert.Equal("zh-TW", InnoLangConverter.ConvertLanguageNameToCultureInfo("ct").Name)
         Assert.Null(InnoLangConverter.ConvertLanguageNameToCultureInfo("klingon"))
     End Sub
 

@@ -32,7 +32,7 @@ Public Class StartupTests
             End Using
         Next
         Using command As RegistryKey = Registry.ClassesRoot.OpenSubKey("RaltaTec\Shell\Open\Command")
-            Assert.EndsWith("RaltaTec.exe ""%1""", CStr(command.GetValue("")))
+            Assert.Equal("""" & ProgramPath & """ ""%1""", CStr(command.GetValue("")))
         End Using
 
         Run("/unassociate")
