@@ -131,7 +131,6 @@ public class PlayerView : Viewer, ITranslatable {
             UpdateRegistryAudioVolume(volumeTrackBar.Value);
             DetachPlayerEventHandlers();
             player.Stop();
-            player.Dispose();
             m_factory.Dispose();
 
             if (isPlayList)
@@ -204,15 +203,15 @@ public class PlayerView : Viewer, ITranslatable {
             // otherwise, we can only report the new position (between 0.0 and 1.0)
             if (durationAvailable)
             {
-                uiSync.Execute(() => this.timelineTrackBar.Value = this.timelineTrackBar.Maximum* e.NewPosition);
+                uiSync.Execute(() => ShowPosition(this.timelineTrackBar.Maximum* e.NewPosition));
                 uiSync.Execute(()=> CheckDemoLimit(e.NewPosition));
-                timelineTrackBar.Value = timelineTrackBar.Maximum * e.NewPosition;
+                ShowPosition(timelineTrackBar.Maximum * e.NewPosition);
                 CheckDemoLimit(e.NewPosition);
                 CheckDemoLimit(e.NewPosition);
             }
             else
             {
-                this.timelineTrackBar.Value = (int)(e.NewPosition * 100);
+                ShowPosition((int)(e.NewPosition * 100));
             }
         }
         private void UpdatePosition(float newPosition) {
@@ -220,13 +219,13 @@ public class PlayerView : Viewer, ITranslatable {
     // if we know the length of the media, we can report the new time position
     // otherwise, we can only report the new position (between 0.0 and 1.0)
     if (durationAvailable) {
-      uiSync.Execute(() => this.timelineTrackBar.Value = this.timelineTrackBar.Maximum * newPosition);
+      uiSync.Execute(() => ShowPosition(this.timelineTrackBar.Maximum * newPosition));
       uiSync.Execute(() => CheckDemoLimit(newPosition));
-      timelineTrackBar.Value = timelineTrackBar.Maximum * newPosition;
+      ShowPosition(timelineTrackBar.Maximum * newPosition);
       CheckDemoLimit(newPosition);
       CheckDemoLimit(newPosition);
     } else {
-      this.timelineTrackBar.Value = (int)(newPosition * 100);
+      ShowPosition((int)(newPosition * 100));
     }
   }
 
@@ -322,8 +321,19 @@ public class PlayerView : Viewer, ITranslatable {
             }
         }
 
+        // Set while the track bar follows the player's own position, which is no seek.
+        private bool showingPosition;
+
+        private void ShowPosition(double value)
+        {
+            showingPosition = true;
+            timelineTrackBar.Value = value;
+            showingPosition = false;
+        }
+
         private void timelineTrackBar_ValueChanged(object sender, EventArgs e)
         {
+            if (showingPosition) return;
             if (durationAvailable)
             {
                 var seekTo = (float) (this.timelineTrackBar.Value/this.timelineTrackBar.Maximum);
@@ -454,7 +464,7 @@ public class PlayerView : Viewer, ITranslatable {
             {
                 m_factory = new MediaPlayerFactory(false);
 
-                IMediaPlayerFactory factory = new MediaPlayerFactory(false);
+                IMediaPlayerFactory factory = m_factory;
                 List<string> optsList = new List<string>{ OpenFilePath};
                 playlist = factory.CreateMediaList<IMediaList>(optsList);
 
@@ -481,7 +491,7 @@ public class PlayerView : Viewer, ITranslatable {
             DetachPlayerEventHandlers();
             AttachPlayerEventHandlers();
 
-            if (GetType().Equals(typeof(AudioPlayerView)))
+            if (GetType().Equals(typeof(AudioPlayerView)) && media != null)
             {
                 media.AddOptions(new[] { "audio-visual=visualizer" });
                 media.AddOptions(new[] { string.Format("effect-list={0}", Globals.AudioVisualizationName) });

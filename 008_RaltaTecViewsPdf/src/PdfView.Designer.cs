@@ -25,7 +25,8 @@ namespace RaltaTec.Views.Pdf {
         private void InitializeComponent() {
             System.ComponentModel.ComponentResourceManager resources = new System.ComponentModel.ComponentResourceManager(typeof(PdfView));
             this.documentSearchbar1 = new RaltaTec.Common.DocumentSearchbar();
-            this.barManager1 = new DevExpress.XtraBars.BarManager();
+            this.components = new System.ComponentModel.Container();
+            this.barManager1 = new DevExpress.XtraBars.BarManager(this.components);
             this.bar2 = new DevExpress.XtraBars.Bar();
             this.exportAsTextBarButtonItem = new DevExpress.XtraBars.BarButtonItem();
             this.exportAsImagesBarButtonItem = new DevExpress.XtraBars.BarButtonItem();

@@ -227,6 +227,21 @@ namespace RaltaTec.Tests
 		}
 
 		[Fact]
+		public void FontSizeBoxKeepsTheSizeWhenEmptiedOrZero()
+		{
+			using (PictureView view = OpenView("Colours.png"))
+			{
+				ComboBoxEdit size = AllControls(view).OfType<ComboBoxEdit>().First(e => !(e is FontEdit));
+				size.EditValue = "20";
+				size.EditValue = "";
+				size.EditValue = "0";
+
+				Form editor = Editor(view);
+				Assert.Equal(20f, editor.GetType().GetProperty("EnvironmentFontSize").GetValue(editor));
+			}
+		}
+
+		[Fact]
 		public void PasteDrawsTheCopiedSelectionIntoAnotherPicture()
 		{
 			using (PictureView source = OpenView("Colours.png"))

@@ -122,6 +122,26 @@ namespace RaltaTec.Tests
 		}
 
 		[Fact]
+		public void PositionTheEngineReportsMovesTheTrackBarWithoutSeeking()
+		{
+			PlayerView view = Show(new PlayerView(), Path.Combine(Data, "Clip.mp4"));
+			SkinButton play = Field<SkinButton>(view, "playButton");
+			Assert.True(PumpUntil(() => !play.Visible));
+			Field<SkinButton>(view, "pauseButton").PerformClick();
+			Assert.True(PumpUntil(() => play.Visible));
+			IPlayer player = Field<IPlayer>(view, "player");
+			float paused = player.Position;
+
+			typeof(PlayerView).GetMethod("Events_PlayerPositionChanged", BindingFlags.NonPublic | BindingFlags.Instance)
+				.Invoke(view, new object[] { player, new Declarations.Events.MediaPlayerPositionChanged(0.9f) });
+			PumpUntil(() => false, 300);
+
+			VISTA_Track timeline = Field<VISTA_Track>(view, "timelineTrackBar");
+			Assert.Equal(0.9, timeline.Value / timeline.Maximum, 3);
+			Assert.Equal(paused, player.Position);
+		}
+
+		[Fact]
 		public void AudioPlaysWithTheChosenVisualization()
 		{
 			var log = new StringWriter();

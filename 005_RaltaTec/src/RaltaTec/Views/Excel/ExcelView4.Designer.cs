@@ -18,7 +18,8 @@ namespace RaltaTec.Views.Excel
         private void InitializeComponent()
         {
             System.ComponentModel.ComponentResourceManager resources = new System.ComponentModel.ComponentResourceManager(typeof(ExcelView4));
-            this.barManager1 = new DevExpress.XtraBars.BarManager();
+            this.components = new System.ComponentModel.Container();
+            this.barManager1 = new DevExpress.XtraBars.BarManager(this.components);
             this.bar1 = new DevExpress.XtraBars.Bar();
             this.editFormattingBarButtonItem = new DevExpress.XtraBars.BarButtonItem();
             this.addSheetBarButtonItem = new DevExpress.XtraBars.BarButtonItem();

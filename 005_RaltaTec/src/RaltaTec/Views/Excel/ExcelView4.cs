@@ -328,6 +328,7 @@ namespace RaltaTec.Views.Excel
             // if the tree has fewer nodes.
             form2.Nodes[0].Nodes[5].Remove();
             rangeExplorer.ShowDialog(this);
+            rangeExplorer.Dispose();
         }
 
         /// <summary>

@@ -599,16 +599,19 @@ namespace RaltaTec.Views.Picture
         // and style. The style toggles are then enabled only for styles the family supports.
         private void repositoryItemFontEdit1_EditValueChanging(object sender, DevExpress.XtraEditors.Controls.ChangingEventArgs e)
         {
-            paintForm.EnvironmentFontFamily = new Font((string)e.NewValue, paintForm.EnvironmentFontSize).FontFamily;
+            using (Font font = new Font((string)e.NewValue, paintForm.EnvironmentFontSize))
+                paintForm.EnvironmentFontFamily = font.FontFamily;
             paintForm.EnvironmentFont = paintForm.EnvironmentFont;
             SetAvailableFontStyleOptions();
         }
 
         private void fontSizeRepositoryItemComboBox_EditValueChanging(object sender, DevExpress.XtraEditors.Controls.ChangingEventArgs e)
         {
-            // Convert.ToInt32 throws on text that is not a whole number. The combo box accepts
-            // free text of up to 4 characters.
-            paintForm.EnvironmentFontSize = Convert.ToInt32(e.NewValue);
+            // The combo box accepts free text of up to 4 characters: text that is no whole number
+            // above zero, such as an emptied box, leaves the size as it is.
+            int size;
+            if (!int.TryParse(Convert.ToString(e.NewValue), out size) || size <= 0) return;
+            paintForm.EnvironmentFontSize = size;
             paintForm.EnvironmentFont = paintForm.EnvironmentFont;
         }
 

@@ -597,6 +597,7 @@ namespace UniversalFileOpener.Views.Pptx
                 string tempfile = Path.Combine(folder, string.Format("page{0}.png", pos));
                 files.Add(tempfile);
                 img.Save(tempfile, ImageFormat.Png);
+                img.Dispose();
             }
             // The temporary files are deleted only after UploadFiles returns. If it throws, they
             // stay in the folder.
