@@ -55,6 +55,7 @@ namespace RaltaTec.Views.Pdf
                 string filePath = System.IO.Path.Combine(tempPath, string.Format("page{0}.png",i));
                 fileToUploadPaths.Add(filePath);
                 image.Save(filePath,System.Drawing.Imaging.ImageFormat.Png);
+                image.Dispose();
             }
 
             FacebookUploader.UploadFiles(fileToUploadPaths.ToArray(),this);
@@ -93,9 +94,11 @@ namespace RaltaTec.Views.Pdf
         }
         public override void Close()
         {
-            // Both handles opened in Open are released here.
+            // Both handles opened in Open, and the print handle if there is one, are released here.
             currentFile.Dispose();
             pdfDoc.Close();
+            if (PrintFile != null)
+                PrintFile.Dispose();
         }
 
         public override void Print()
@@ -512,6 +515,7 @@ namespace RaltaTec.Views.Pdf
                     System.Drawing.Bitmap image = currentFile.GetPageImage(i, 96);
                     image.Save(System.IO.Path.Combine(this.folderBrowserDialog1.SelectedPath,
                         string.Format("page{0}.png", i)), System.Drawing.Imaging.ImageFormat.Png);
+                    image.Dispose();
                 }
             }
         }

@@ -50,16 +50,22 @@ namespace RaltaTec.Views.Wpd {
 
             process.OutputDataReceived += new DataReceivedEventHandler(DataReceived);
 
-            process.Start();
-            process.BeginOutputReadLine();
-            // The parameterless WaitForExit also waits for the asynchronous output events to
-            // finish, so every line is written before the writer closes.
-            process.WaitForExit();
-
-            // Closing flushes the HTML and releases the file before the viewer reads it and it is
-            // deleted.
-            WriteSW.Close();
-            WriteSW.Dispose();
+            try
+            {
+                process.Start();
+                process.BeginOutputReadLine();
+                // The parameterless WaitForExit also waits for the asynchronous output events to
+                // finish, so every line is written before the writer closes.
+                process.WaitForExit();
+            }
+            finally
+            {
+                // Closing flushes the HTML and releases the file before the viewer reads it and it
+                // is deleted, also when the converter cannot be started.
+                WriteSW.Close();
+                WriteSW.Dispose();
+                process.Dispose();
+            }
 
             base.Open(fullPath);
 
@@ -72,8 +78,9 @@ namespace RaltaTec.Views.Wpd {
 
         private void DataReceived(object sender, DataReceivedEventArgs e)
         {
-            // e.Data lacks its line break and is null at end of stream, which writes nothing.
-            WriteSW.Write(e.Data);
+            // e.Data lacks its line break, which is written back; at end of stream it is null,
+            // which writes only a line break.
+            WriteSW.WriteLine(e.Data);
         }
 
 		protected override void Dispose(bool disposing) {

@@ -26,6 +26,7 @@ namespace DevExpress.XtraRichEdit
         readonly Dictionary<string, string> classRules = new Dictionary<string, string>();
         readonly StringBuilder rtf = new StringBuilder(@"{\rtf1\ansi\deff0{\fonttbl{\f0 Times New Roman;}}");
         bool lineStart = true;
+        bool spacePending;
 
         public static string Convert(string html)
         {
@@ -102,12 +103,17 @@ namespace DevExpress.XtraRichEdit
             }
         }
 
-        // Runs of white space show as one space, and none at the start of a line.
+        // Runs of white space show as one space, also across elements, and none at the start or
+        // the end of a line.
         void WriteText(string text, Format format)
         {
             text = Regex.Replace(text, @"\s+", " ");
-            if (lineStart) text = text.TrimStart();
+            bool spaceAfter = text.EndsWith(" ");
+            bool space = !lineStart && (spacePending || text.StartsWith(" "));
+            text = text.Trim();
+            spacePending = space && text.Length == 0 || spaceAfter;
             if (text.Length == 0) return;
+            if (space) text = " " + text;
             lineStart = false;
             rtf.Append(@"{\plain\fs").Append(format.HalfPoints);
             if (format.Bold) rtf.Append(@"\b");

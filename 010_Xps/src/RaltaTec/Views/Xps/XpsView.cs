@@ -27,6 +27,9 @@ namespace RaltaTec.Views.Xps
 
         private DocumentViewer documentViewer;
 
+        // Open while the viewer shows its pages; closed by Close.
+        private XpsDocument xpsDocument;
+
         #endregion
 
 		public XpsView():base()
@@ -51,6 +54,7 @@ namespace RaltaTec.Views.Xps
             base.Open(filePath);
             // Read-only access, so viewing never changes the file on disk.
             XpsDocument xpsDoc = new XpsDocument(filePath, FileAccess.Read);
+            xpsDocument = xpsDoc;
             ElementHost host = new ElementHost();
             DocumentViewer docViewer = new DocumentViewer();
             docViewer.HorizontalAlignment = System.Windows.HorizontalAlignment.Stretch;
@@ -83,6 +87,12 @@ namespace RaltaTec.Views.Xps
             // control.
             this.Controls.Add(host);
 
+        }
+
+        public override void Close()
+        {
+            base.Close();
+            xpsDocument.Close();
         }
 
         public override void Print()
