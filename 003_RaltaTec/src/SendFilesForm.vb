@@ -112,7 +112,6 @@ Public Class SendFilesForm
 
         Me.MessageGroupControl.Text = Translator.MainInstance.TranslateString(Me.MessageGroupControl.Text)
 
-        Me.MessageGroupControl.Text = Translator.MainInstance.TranslateString(Me.MessageGroupControl.Text)
         Me.AttachmentsGroupControl.Text = Translator.MainInstance.TranslateString(Me.AttachmentsGroupControl.Text)
 
         Me.AddAttachmentButton.Text = Translator.MainInstance.TranslateString(Me.AddAttachmentButton.Text)

@@ -407,7 +407,6 @@ namespace RaltaTec.Views.Excel
             editFormattingBarButtonItem.Caption = Localization.Translator.MainInstance.TranslateString(editFormattingBarButtonItem.Caption);
             addSheetBarButtonItem.Caption = Localization.Translator.MainInstance.TranslateString(addSheetBarButtonItem.Caption);
             insertSheetBarButtonItem.Caption = Localization.Translator.MainInstance.TranslateString(insertSheetBarButtonItem.Caption);
-            insertSheetBarButtonItem.Caption = Localization.Translator.MainInstance.TranslateString(insertSheetBarButtonItem.Caption);
             renameSheetBarButtonItem.Caption = Localization.Translator.MainInstance.TranslateString(renameSheetBarButtonItem.Caption);
             removeActiveSheetBarButtonItem.Caption = Localization.Translator.MainInstance.TranslateString(removeActiveSheetBarButtonItem.Caption);
             clearSheetsBarButtonItem.Caption = Localization.Translator.MainInstance.TranslateString(clearSheetsBarButtonItem.Caption);

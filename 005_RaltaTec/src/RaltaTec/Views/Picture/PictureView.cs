@@ -90,7 +90,6 @@ namespace RaltaTec.Views.Picture
              this.desaturateBarButtonItem.Caption = Translator.MainInstance.TranslateString(this.desaturateBarButtonItem.Caption);
              this.blurBarButtonItem.Caption = Translator.MainInstance.TranslateString(this.blurBarButtonItem.Caption);
              this.glowBarButtonItem.Caption = Translator.MainInstance.TranslateString(this.glowBarButtonItem.Caption);
-             this.blurBarButtonItem.Caption = Translator.MainInstance.TranslateString(this.blurBarButtonItem.Caption);
              this.inkSketchBarButtonItem.Caption = Translator.MainInstance.TranslateString(this.inkSketchBarButtonItem.Caption);
              this.sepiaBarButtonItem.Caption = Translator.MainInstance.TranslateString(this.sepiaBarButtonItem.Caption);
              this.redEyeRemovalBarButtonItem.Caption = Translator.MainInstance.TranslateString(this.redEyeRemovalBarButtonItem.Caption);
@@ -121,16 +120,10 @@ namespace RaltaTec.Views.Picture
              this.toggleItalicBarButtonItem.Caption = Translator.MainInstance.TranslateString(this.toggleItalicBarButtonItem.Caption);
              this.toggleUnderlineBarButtonItem.Caption = Translator.MainInstance.TranslateString(this.toggleUnderlineBarButtonItem.Caption);
              this.toggleStrikethroughBarButtonItem.Caption = Translator.MainInstance.TranslateString(this.toggleStrikethroughBarButtonItem.Caption);
-             this.brushWidthBarStaticItem.Caption = Translator.MainInstance.TranslateString(this.brushWidthBarStaticItem.Caption);
              this.brushWidthBarEditItem.Caption = Translator.MainInstance.TranslateString(this.brushWidthBarEditItem.Caption);
              this.colorBarEditItem.Caption = Translator.MainInstance.TranslateString(this.colorBarEditItem.Caption);
-             this.colorBarStaticItem.Caption = Translator.MainInstance.TranslateString(this.colorBarStaticItem.Caption);
              this.fontBarEditItem.Caption = Translator.MainInstance.TranslateString(this.fontBarEditItem.Caption);
              this.fontSizeBarEditItem.Caption = Translator.MainInstance.TranslateString(this.fontSizeBarEditItem.Caption);
-             this.toggleBoldBarButtonItem.Caption = Translator.MainInstance.TranslateString(this.toggleBoldBarButtonItem.Caption);
-             this.toggleItalicBarButtonItem.Caption = Translator.MainInstance.TranslateString(this.toggleItalicBarButtonItem.Caption);
-             this.toggleUnderlineBarButtonItem.Caption = Translator.MainInstance.TranslateString(this.toggleUnderlineBarButtonItem.Caption);
-             this.toggleStrikethroughBarButtonItem.Caption = Translator.MainInstance.TranslateString(this.toggleStrikethroughBarButtonItem.Caption);
         }
         public override bool SupportsFacebook
         {
