@@ -14,15 +14,10 @@ namespace PluginInstaller
 					SevenZipBase.SetLibraryPath("7z\\7z.dll");
 					// First argument is a '|'-separated list of archive paths; quotes are stripped
 					// first, so paths cannot contain literal quote characters.
-					string[] archivePaths = args[0].Replace("\"", "").Split(new char[]
-					{
-						'|'
-					});
+					string[] archivePaths = args[0].Replace("\"", "").Split('|');
 					string targetFolder = args[1].Replace("\"", "");
-					string[] array2 = archivePaths;
-					for (int i = 0; i < array2.Length; i++)
+					foreach (string file in archivePaths)
 					{
-						string file = array2[i];
 						using (SevenZipExtractor sevenZipExtractor = new SevenZipExtractor(file, InArchiveFormat.SevenZip))
 						{
 							sevenZipExtractor.ExtractArchive(targetFolder);
