@@ -27,15 +27,13 @@ Public Class Translator
         'Runtime Dictionary
         For Each currentNode As XmlNode In rootNode.ChildNodes
 
-            rootNode = currentNode
-
             Try
                 ' Each entry's first child is the original text and the second is its translation.
                 ' A duplicate key makes Add throw, so the first occurrence wins.
-                TranslationDictionary.Add(rootNode.ChildNodes(0).InnerText, rootNode.ChildNodes(1).InnerText)
+                TranslationDictionary.Add(currentNode.ChildNodes(0).InnerText, currentNode.ChildNodes(1).InnerText)
             Catch ex As ArgumentException
                 'Display double entry
-                Console.WriteLine("Duplicate translation entry: " & rootNode.ChildNodes(0).InnerText)
+                Console.WriteLine("Duplicate translation entry: " & currentNode.ChildNodes(0).InnerText)
             End Try
         Next
     End Sub
