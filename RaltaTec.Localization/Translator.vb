@@ -21,11 +21,11 @@ Public Class Translator
         xmlDocument.Load(dictionaryPath)
 
         ' Assumes the document element is the second top-level node, as after an XML declaration.
-        Dim rootNode As XmlNode = xmlDocument.ChildNodes(1).ChildNodes(0)
+        Dim entriesNode As XmlNode = xmlDocument.ChildNodes(1).ChildNodes(0)
         Dim settingsNode As XmlNode = xmlDocument.ChildNodes(1).ChildNodes(1)
 
         'Runtime Dictionary
-        For Each currentNode As XmlNode In rootNode.ChildNodes
+        For Each currentNode As XmlNode In entriesNode.ChildNodes
 
             Try
                 ' Each entry's first child is the original text and the second is its translation.
