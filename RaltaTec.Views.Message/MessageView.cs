@@ -36,10 +36,10 @@ namespace RaltaTec.Views.Message
             OpenFilePath = filePath;
             // Read access only. This overload allows no sharing, so other programs cannot open the
             // file until it is closed below.
-            System.IO.Stream ms = System.IO.File.Open(filePath, System.IO.FileMode.Open, System.IO.FileAccess.Read);
+            System.IO.Stream stream = System.IO.File.Open(filePath, System.IO.FileMode.Open, System.IO.FileAccess.Read);
             iwantedue.OutlookStorage.Message msg;
-            using (ms)
-                msg = new iwantedue.OutlookStorage.Message(ms);
+            using (stream)
+                msg = new iwantedue.OutlookStorage.Message(stream);
             richEditControl1.RtfText = msg.BodyRTF;
             // Called after the body is loaded so the panel stays read-only.
             DisableEditingToolbar();
