@@ -13,7 +13,7 @@ namespace RaltaTec.Views.Wpd {
 	[RequiredPlugin( "Wpd" )]
     public class WpdView : DocumentView {
 
-        private StreamWriter WriteSW;
+        private StreamWriter htmlWriter;
 
 		private IContainer components = null;
 
@@ -37,7 +37,7 @@ namespace RaltaTec.Views.Wpd {
             string tmpDir = Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData);
             string fullPath = tmpDir + @"\RaltaTec.Wpd.html";
 
-            WriteSW = new StreamWriter(File.Create(fullPath));
+            htmlWriter = new StreamWriter(File.Create(fullPath));
 
             startInfo.RedirectStandardOutput = true;
             startInfo.UseShellExecute = false;
@@ -62,8 +62,8 @@ namespace RaltaTec.Views.Wpd {
             {
                 // Closing flushes the HTML and releases the file before the viewer reads it and it
                 // is deleted, also when the converter cannot be started.
-                WriteSW.Close();
-                WriteSW.Dispose();
+                htmlWriter.Close();
+                htmlWriter.Dispose();
                 process.Dispose();
             }
 
@@ -80,7 +80,7 @@ namespace RaltaTec.Views.Wpd {
         {
             // e.Data lacks its line break, which is written back; at end of stream it is null,
             // which writes only a line break.
-            WriteSW.WriteLine(e.Data);
+            htmlWriter.WriteLine(e.Data);
         }
 
 		protected override void Dispose(bool disposing) {
