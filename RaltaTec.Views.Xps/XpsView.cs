@@ -72,13 +72,13 @@ namespace RaltaTec.Views.Xps
             documentViewer = docViewer;
             // The template parts are found by name. Hiding the bars relies on the default
             // template, where the content host's parent grid holds them as its first child.
-            ScrollViewer ctControl = (ScrollViewer)(docViewer.Template.FindName("PART_ContentHost", docViewer) as ScrollViewer);
+            ScrollViewer ctControl = docViewer.Template.FindName("PART_ContentHost", docViewer) as ScrollViewer;
             Grid testGrid = ctControl.Parent as Grid;
 
             // removes left and top black bars
             testGrid.Children[0].Visibility = Visibility.Collapsed;
 
-            ContentControl findToolBarHost = (ContentControl)(docViewer.Template.FindName("PART_FindToolBarHost", docViewer) as ContentControl);
+            ContentControl findToolBarHost = docViewer.Template.FindName("PART_FindToolBarHost", docViewer) as ContentControl;
 
             // Dock the ElementHost control to fill form and add to controls
             // of Windows Forms control
