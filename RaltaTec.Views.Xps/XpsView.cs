@@ -53,8 +53,7 @@ namespace RaltaTec.Views.Xps
         {
             base.Open(filePath);
             // Read-only access, so viewing never changes the file on disk.
-            XpsDocument xpsDoc = new XpsDocument(filePath, FileAccess.Read);
-            xpsDocument = xpsDoc;
+            xpsDocument = new XpsDocument(filePath, FileAccess.Read);
             ElementHost host = new ElementHost();
             DocumentViewer docViewer = new DocumentViewer();
             docViewer.HorizontalAlignment = System.Windows.HorizontalAlignment.Stretch;
@@ -65,7 +64,7 @@ namespace RaltaTec.Views.Xps
             docViewer.Height = double.NaN;
             // The Document property takes an IDocumentPaginatorSource, so the fixed document
             // sequence is cast to it.
-            docViewer.Document = (IDocumentPaginatorSource)xpsDoc.GetFixedDocumentSequence();
+            docViewer.Document = (IDocumentPaginatorSource)xpsDocument.GetFixedDocumentSequence();
             host.Child = docViewer;
 
             // Kept so that Print, Find, zoom and paging act on the viewer shown here.
