@@ -71,11 +71,11 @@ namespace RaltaTec.Views.Xps
             documentViewer = docViewer;
             // The template parts are found by name. Hiding the bars relies on the default
             // template, where the content host's parent grid holds them as its first child.
-            ScrollViewer ctControl = docViewer.Template.FindName("PART_ContentHost", docViewer) as ScrollViewer;
-            Grid testGrid = ctControl.Parent as Grid;
+            ScrollViewer contentHost = docViewer.Template.FindName("PART_ContentHost", docViewer) as ScrollViewer;
+            Grid contentHostGrid = contentHost.Parent as Grid;
 
             // removes left and top black bars
-            testGrid.Children[0].Visibility = Visibility.Collapsed;
+            contentHostGrid.Children[0].Visibility = Visibility.Collapsed;
 
             ContentControl findToolBarHost = docViewer.Template.FindName("PART_FindToolBarHost", docViewer) as ContentControl;
 
