@@ -6,7 +6,6 @@ using System.Windows.Xps.Packaging;
 using System.Windows.Forms.Integration;
 using System.Windows.Controls;
 using System.Windows;
-using System.Windows.Documents;
 
 using RaltaTec.Common;
 
@@ -62,9 +61,7 @@ namespace RaltaTec.Views.Xps
             // the host gives it.
             docViewer.Width = double.NaN;
             docViewer.Height = double.NaN;
-            // The Document property takes an IDocumentPaginatorSource, so the fixed document
-            // sequence is cast to it.
-            docViewer.Document = (IDocumentPaginatorSource)xpsDocument.GetFixedDocumentSequence();
+            docViewer.Document = xpsDocument.GetFixedDocumentSequence();
             host.Child = docViewer;
 
             // Kept so that Print, Find, zoom and paging act on the viewer shown here.
