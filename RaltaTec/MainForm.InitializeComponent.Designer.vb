@@ -50,7 +50,7 @@ Partial Class MainForm
         Me.LanguageBarButtonItem = New DevExpress.XtraBars.BarButtonItem()
         Me.VisualizationsBarButtonItem = New DevExpress.XtraBars.BarButtonItem()
         Me.InstallAllPluginsBarButtonItem = New DevExpress.XtraBars.BarButtonItem()
-        Me.w = New DevExpress.XtraBars.BarSubItem()
+        Me.HelpBarSubItem = New DevExpress.XtraBars.BarSubItem()
         Me.AboutBarButtonItem = New DevExpress.XtraBars.BarButtonItem()
         Me.SupportBarButtonItem = New DevExpress.XtraBars.BarButtonItem()
         Me.RegisterBarButtonItem = New DevExpress.XtraBars.BarButtonItem()
@@ -229,7 +229,7 @@ Partial Class MainForm
         Me.Bar2.DockCol = 0
         Me.Bar2.DockRow = 0
         Me.Bar2.DockStyle = DevExpress.XtraBars.BarDockStyle.Top
-        Me.Bar2.LinksPersistInfo.AddRange(New DevExpress.XtraBars.LinkPersistInfo() {New DevExpress.XtraBars.LinkPersistInfo(Me.FileBarSubItem, True), New DevExpress.XtraBars.LinkPersistInfo(Me.EditBarSubItem), New DevExpress.XtraBars.LinkPersistInfo(Me.ToolsBarSubItem), New DevExpress.XtraBars.LinkPersistInfo(Me.w)})
+        Me.Bar2.LinksPersistInfo.AddRange(New DevExpress.XtraBars.LinkPersistInfo() {New DevExpress.XtraBars.LinkPersistInfo(Me.FileBarSubItem, True), New DevExpress.XtraBars.LinkPersistInfo(Me.EditBarSubItem), New DevExpress.XtraBars.LinkPersistInfo(Me.ToolsBarSubItem), New DevExpress.XtraBars.LinkPersistInfo(Me.HelpBarSubItem)})
         Me.Bar2.OptionsBar.AllowQuickCustomization = False
         Me.Bar2.OptionsBar.DisableCustomization = True
         Me.Bar2.OptionsBar.DrawDragBorder = False
@@ -430,12 +430,12 @@ Partial Class MainForm
         Me.InstallAllPluginsBarButtonItem.Id = 109
         Me.InstallAllPluginsBarButtonItem.Name = "InstallAllPluginsBarButtonItem"
         '
-        'w
+        'HelpBarSubItem
         '
-        Me.w.Caption = "&Help"
-        Me.w.Id = 18
-        Me.w.LinksPersistInfo.AddRange(New DevExpress.XtraBars.LinkPersistInfo() {New DevExpress.XtraBars.LinkPersistInfo(Me.AboutBarButtonItem), New DevExpress.XtraBars.LinkPersistInfo(Me.SupportBarButtonItem), New DevExpress.XtraBars.LinkPersistInfo(Me.RegisterBarButtonItem), New DevExpress.XtraBars.LinkPersistInfo(Me.ClearLicenseBarButtonItem), New DevExpress.XtraBars.LinkPersistInfo(Me.UpdateBarButtonItem)})
-        Me.w.Name = "w"
+        Me.HelpBarSubItem.Caption = "&Help"
+        Me.HelpBarSubItem.Id = 18
+        Me.HelpBarSubItem.LinksPersistInfo.AddRange(New DevExpress.XtraBars.LinkPersistInfo() {New DevExpress.XtraBars.LinkPersistInfo(Me.AboutBarButtonItem), New DevExpress.XtraBars.LinkPersistInfo(Me.SupportBarButtonItem), New DevExpress.XtraBars.LinkPersistInfo(Me.RegisterBarButtonItem), New DevExpress.XtraBars.LinkPersistInfo(Me.ClearLicenseBarButtonItem), New DevExpress.XtraBars.LinkPersistInfo(Me.UpdateBarButtonItem)})
+        Me.HelpBarSubItem.Name = "HelpBarSubItem"
         '
         'AboutBarButtonItem
         '
@@ -930,7 +930,7 @@ Partial Class MainForm
         Me.BarManager1.DockControls.Add(Me.barDockControlLeft)
         Me.BarManager1.DockControls.Add(Me.barDockControlRight)
         Me.BarManager1.Form = Me
-        Me.BarManager1.Items.AddRange(New DevExpress.XtraBars.BarItem() {Me.BarButtonItem1, Me.BarButtonItem2, Me.FileBarSubItem, Me.EditBarSubItem, Me.OpenBarButtonItem, Me.CopyBarButtonItem, Me.PrintBarButtonItem, Me.PrintPreviewBarButtonItem, Me.QuitBarButtonItem, Me.SaveAsBarButtonItem, Me.BarButtonItem3, Me.ToolsBarSubItem, Me.SettingsBarButtonItem, Me.BarButtonItem4, Me.w, Me.AboutBarButtonItem, Me.CloseBarButtonItem, Me.FindBarButtonItem, Me.ReloadBarButtonItem, Me.RegisterDemoBarButtonItem, Me.CloseDemoNoticeBarButtonItem, Me.BarEditItem1, Me.FindBarButtonItem4, Me.CloseFindBarButtonItem, Me.ZoomInBarButtonItem, Me.ZoomOutBarButtonItem, Me.SizeBarStaticItem, Me.DateModifiedBarStaticItem, Me.FileTypeBarStaticItem, Me.FileNameBarStaticItem, Me.ResetZoomBarButtonItem, Me.FindNextBarButtonItem, Me.OpenBarButtonItem3, Me.CloseBarButtonItem3, Me.FirstBarButtonItem3, Me.PreviousBarButtonItem3, Me.NextBarButtonItem3, Me.LastBarButtonItem3, Me.FindBarButtonItem3, Me.PrintBarButtonItem3, Me.ZoomInBarButtonItem3, Me.ZoomOutBarButtonItem3, Me.SaveAsBarButtonItem3, Me.ReloadBarButtonItem3, Me.ResetZoomBarButtonItem3, Me.RegisterNowBarButtonItem, Me.LanguageBarSubItem, Me.BarButtonItem5, Me.RegisterBarButtonItem, Me.BarButtonItem6, Me.SaveBarButtonItem3, Me.SaveBarButtonItem, Me.SendBarButtonItem, Me.ZipBarLargeButtonItem, Me.BarButtonItem7, Me.UndoChangesBarLargeButtonItem, Me.MailSettingsBarButtonItem, Me.UndoAllChangesBarButtonItem, Me.LanguageBarButtonItem, Me.ShareBarLargeButtonItem, Me.PasteBarButtonItem, Me.RegisterBarLargeButtonItem, Me.NewTabBarButtonItem, Me.CloseAllBarButtonItem, Me.UndoBarLargeButtonItem3, Me.RedoBarLargeButtonItem3, Me.SettingsBarLargeButtonItem, Me.UndoBarLargeButtonItem, Me.RedoBarLargeButtonItem, Me.VisualizationsBarButtonItem, Me.ClearLicenseBarButtonItem, Me.SupportBarButtonItem, Me.UpdateBarButtonItem, Me.InstallAllPluginsBarButtonItem})
+        Me.BarManager1.Items.AddRange(New DevExpress.XtraBars.BarItem() {Me.BarButtonItem1, Me.BarButtonItem2, Me.FileBarSubItem, Me.EditBarSubItem, Me.OpenBarButtonItem, Me.CopyBarButtonItem, Me.PrintBarButtonItem, Me.PrintPreviewBarButtonItem, Me.QuitBarButtonItem, Me.SaveAsBarButtonItem, Me.BarButtonItem3, Me.ToolsBarSubItem, Me.SettingsBarButtonItem, Me.BarButtonItem4, Me.HelpBarSubItem, Me.AboutBarButtonItem, Me.CloseBarButtonItem, Me.FindBarButtonItem, Me.ReloadBarButtonItem, Me.RegisterDemoBarButtonItem, Me.CloseDemoNoticeBarButtonItem, Me.BarEditItem1, Me.FindBarButtonItem4, Me.CloseFindBarButtonItem, Me.ZoomInBarButtonItem, Me.ZoomOutBarButtonItem, Me.SizeBarStaticItem, Me.DateModifiedBarStaticItem, Me.FileTypeBarStaticItem, Me.FileNameBarStaticItem, Me.ResetZoomBarButtonItem, Me.FindNextBarButtonItem, Me.OpenBarButtonItem3, Me.CloseBarButtonItem3, Me.FirstBarButtonItem3, Me.PreviousBarButtonItem3, Me.NextBarButtonItem3, Me.LastBarButtonItem3, Me.FindBarButtonItem3, Me.PrintBarButtonItem3, Me.ZoomInBarButtonItem3, Me.ZoomOutBarButtonItem3, Me.SaveAsBarButtonItem3, Me.ReloadBarButtonItem3, Me.ResetZoomBarButtonItem3, Me.RegisterNowBarButtonItem, Me.LanguageBarSubItem, Me.BarButtonItem5, Me.RegisterBarButtonItem, Me.BarButtonItem6, Me.SaveBarButtonItem3, Me.SaveBarButtonItem, Me.SendBarButtonItem, Me.ZipBarLargeButtonItem, Me.BarButtonItem7, Me.UndoChangesBarLargeButtonItem, Me.MailSettingsBarButtonItem, Me.UndoAllChangesBarButtonItem, Me.LanguageBarButtonItem, Me.ShareBarLargeButtonItem, Me.PasteBarButtonItem, Me.RegisterBarLargeButtonItem, Me.NewTabBarButtonItem, Me.CloseAllBarButtonItem, Me.UndoBarLargeButtonItem3, Me.RedoBarLargeButtonItem3, Me.SettingsBarLargeButtonItem, Me.UndoBarLargeButtonItem, Me.RedoBarLargeButtonItem, Me.VisualizationsBarButtonItem, Me.ClearLicenseBarButtonItem, Me.SupportBarButtonItem, Me.UpdateBarButtonItem, Me.InstallAllPluginsBarButtonItem})
         Me.BarManager1.MainMenu = Me.Bar2
         Me.BarManager1.MaxItemId = 110
         Me.BarManager1.RepositoryItems.AddRange(New DevExpress.XtraEditors.Repository.RepositoryItem() {Me.RepositoryItemTextEdit1})

@@ -28,7 +28,7 @@ Partial Public Class MainForm
     Private WithEvents SaveAsBarButtonItem As DevExpress.XtraBars.BarButtonItem
     Private WithEvents ToolsBarSubItem As DevExpress.XtraBars.BarSubItem
     Private WithEvents SettingsBarButtonItem As DevExpress.XtraBars.BarButtonItem
-    Private WithEvents w As DevExpress.XtraBars.BarSubItem
+    Private WithEvents HelpBarSubItem As DevExpress.XtraBars.BarSubItem
     Private WithEvents AboutBarButtonItem As DevExpress.XtraBars.BarButtonItem
     Private WithEvents BarButtonItem3 As DevExpress.XtraBars.BarButtonItem
     Private WithEvents BarButtonItem4 As DevExpress.XtraBars.BarButtonItem

@@ -45,7 +45,7 @@ Partial Public Class MainForm
         FileBarSubItem.Caption = Translator.MainInstance.TranslateString(FileBarSubItem.Caption)
         EditBarSubItem.Caption = Translator.MainInstance.TranslateString(EditBarSubItem.Caption)
         ToolsBarSubItem.Caption = Translator.MainInstance.TranslateString(ToolsBarSubItem.Caption)
-        w.Caption = Translator.MainInstance.TranslateString(w.Caption)
+        HelpBarSubItem.Caption = Translator.MainInstance.TranslateString(HelpBarSubItem.Caption)
         AboutBarButtonItem.Caption = Translator.MainInstance.TranslateString(AboutBarButtonItem.Caption)
         SupportBarButtonItem.Caption = Translator.MainInstance.TranslateString(SupportBarButtonItem.Caption)
         SettingsBarButtonItem.Caption = Translator.MainInstance.TranslateString(SettingsBarButtonItem.Caption)
