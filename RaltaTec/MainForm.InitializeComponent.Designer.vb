@@ -41,8 +41,8 @@ Partial Class MainForm
         Me.ZoomInBarButtonItem = New DevExpress.XtraBars.BarButtonItem()
         Me.ZoomOutBarButtonItem = New DevExpress.XtraBars.BarButtonItem()
         Me.ResetZoomBarButtonItem = New DevExpress.XtraBars.BarButtonItem()
-        Me.UndoBarLargeButtonItem = New DevExpress.XtraBars.BarButtonItem()
-        Me.RedoBarLargeButtonItem = New DevExpress.XtraBars.BarButtonItem()
+        Me.UndoBarButtonItem = New DevExpress.XtraBars.BarButtonItem()
+        Me.RedoBarButtonItem = New DevExpress.XtraBars.BarButtonItem()
         Me.UndoAllChangesBarButtonItem = New DevExpress.XtraBars.BarButtonItem()
         Me.ToolsBarSubItem = New DevExpress.XtraBars.BarSubItem()
         Me.SettingsBarButtonItem = New DevExpress.XtraBars.BarButtonItem()
@@ -319,7 +319,7 @@ Partial Class MainForm
         '
         Me.EditBarSubItem.Caption = "&Edit"
         Me.EditBarSubItem.Id = 3
-        Me.EditBarSubItem.LinksPersistInfo.AddRange(New DevExpress.XtraBars.LinkPersistInfo() {New DevExpress.XtraBars.LinkPersistInfo(Me.CopyBarButtonItem), New DevExpress.XtraBars.LinkPersistInfo(Me.PasteBarButtonItem), New DevExpress.XtraBars.LinkPersistInfo(Me.FindBarButtonItem, True), New DevExpress.XtraBars.LinkPersistInfo(Me.FindNextBarButtonItem), New DevExpress.XtraBars.LinkPersistInfo(Me.ZoomInBarButtonItem, True), New DevExpress.XtraBars.LinkPersistInfo(Me.ZoomOutBarButtonItem), New DevExpress.XtraBars.LinkPersistInfo(Me.ResetZoomBarButtonItem), New DevExpress.XtraBars.LinkPersistInfo(Me.UndoBarLargeButtonItem, True), New DevExpress.XtraBars.LinkPersistInfo(Me.RedoBarLargeButtonItem), New DevExpress.XtraBars.LinkPersistInfo(Me.UndoAllChangesBarButtonItem)})
+        Me.EditBarSubItem.LinksPersistInfo.AddRange(New DevExpress.XtraBars.LinkPersistInfo() {New DevExpress.XtraBars.LinkPersistInfo(Me.CopyBarButtonItem), New DevExpress.XtraBars.LinkPersistInfo(Me.PasteBarButtonItem), New DevExpress.XtraBars.LinkPersistInfo(Me.FindBarButtonItem, True), New DevExpress.XtraBars.LinkPersistInfo(Me.FindNextBarButtonItem), New DevExpress.XtraBars.LinkPersistInfo(Me.ZoomInBarButtonItem, True), New DevExpress.XtraBars.LinkPersistInfo(Me.ZoomOutBarButtonItem), New DevExpress.XtraBars.LinkPersistInfo(Me.ResetZoomBarButtonItem), New DevExpress.XtraBars.LinkPersistInfo(Me.UndoBarButtonItem, True), New DevExpress.XtraBars.LinkPersistInfo(Me.RedoBarButtonItem), New DevExpress.XtraBars.LinkPersistInfo(Me.UndoAllChangesBarButtonItem)})
         Me.EditBarSubItem.Name = "EditBarSubItem"
         '
         'CopyBarButtonItem
@@ -371,19 +371,19 @@ Partial Class MainForm
         Me.ResetZoomBarButtonItem.Id = 49
         Me.ResetZoomBarButtonItem.Name = "ResetZoomBarButtonItem"
         '
-        'UndoBarLargeButtonItem
+        'UndoBarButtonItem
         '
-        Me.UndoBarLargeButtonItem.Caption = "&Undo"
-        Me.UndoBarLargeButtonItem.Enabled = False
-        Me.UndoBarLargeButtonItem.Id = 103
-        Me.UndoBarLargeButtonItem.Name = "UndoBarLargeButtonItem"
+        Me.UndoBarButtonItem.Caption = "&Undo"
+        Me.UndoBarButtonItem.Enabled = False
+        Me.UndoBarButtonItem.Id = 103
+        Me.UndoBarButtonItem.Name = "UndoBarButtonItem"
         '
-        'RedoBarLargeButtonItem
+        'RedoBarButtonItem
         '
-        Me.RedoBarLargeButtonItem.Caption = "&Redo"
-        Me.RedoBarLargeButtonItem.Enabled = False
-        Me.RedoBarLargeButtonItem.Id = 104
-        Me.RedoBarLargeButtonItem.Name = "RedoBarLargeButtonItem"
+        Me.RedoBarButtonItem.Caption = "&Redo"
+        Me.RedoBarButtonItem.Enabled = False
+        Me.RedoBarButtonItem.Id = 104
+        Me.RedoBarButtonItem.Name = "RedoBarButtonItem"
         '
         'UndoAllChangesBarButtonItem
         '
@@ -930,7 +930,7 @@ Partial Class MainForm
         Me.BarManager1.DockControls.Add(Me.barDockControlLeft)
         Me.BarManager1.DockControls.Add(Me.barDockControlRight)
         Me.BarManager1.Form = Me
-        Me.BarManager1.Items.AddRange(New DevExpress.XtraBars.BarItem() {Me.BarButtonItem1, Me.BarButtonItem2, Me.FileBarSubItem, Me.EditBarSubItem, Me.OpenBarButtonItem, Me.CopyBarButtonItem, Me.PrintBarButtonItem, Me.PrintPreviewBarButtonItem, Me.QuitBarButtonItem, Me.SaveAsBarButtonItem, Me.BarButtonItem3, Me.ToolsBarSubItem, Me.SettingsBarButtonItem, Me.BarButtonItem4, Me.HelpBarSubItem, Me.AboutBarButtonItem, Me.CloseBarButtonItem, Me.FindBarButtonItem, Me.ReloadBarButtonItem, Me.RegisterDemoBarButtonItem, Me.CloseDemoNoticeBarButtonItem, Me.BarEditItem1, Me.FindBarButtonItem4, Me.CloseFindBarButtonItem, Me.ZoomInBarButtonItem, Me.ZoomOutBarButtonItem, Me.SizeBarStaticItem, Me.DateModifiedBarStaticItem, Me.FileTypeBarStaticItem, Me.FileNameBarStaticItem, Me.ResetZoomBarButtonItem, Me.FindNextBarButtonItem, Me.OpenBarButtonItem3, Me.CloseBarButtonItem3, Me.FirstBarButtonItem3, Me.PreviousBarButtonItem3, Me.NextBarButtonItem3, Me.LastBarButtonItem3, Me.FindBarButtonItem3, Me.PrintBarButtonItem3, Me.ZoomInBarButtonItem3, Me.ZoomOutBarButtonItem3, Me.SaveAsBarButtonItem3, Me.ReloadBarButtonItem3, Me.ResetZoomBarButtonItem3, Me.RegisterNowBarButtonItem, Me.LanguageBarSubItem, Me.BarButtonItem5, Me.RegisterBarButtonItem, Me.BarButtonItem6, Me.SaveBarButtonItem3, Me.SaveBarButtonItem, Me.SendBarButtonItem, Me.ZipBarLargeButtonItem, Me.BarButtonItem7, Me.UndoChangesBarLargeButtonItem, Me.MailSettingsBarButtonItem, Me.UndoAllChangesBarButtonItem, Me.LanguageBarButtonItem, Me.ShareBarLargeButtonItem, Me.PasteBarButtonItem, Me.RegisterBarLargeButtonItem, Me.NewTabBarButtonItem, Me.CloseAllBarButtonItem, Me.UndoBarLargeButtonItem3, Me.RedoBarLargeButtonItem3, Me.SettingsBarLargeButtonItem, Me.UndoBarLargeButtonItem, Me.RedoBarLargeButtonItem, Me.VisualizationsBarButtonItem, Me.ClearLicenseBarButtonItem, Me.SupportBarButtonItem, Me.UpdateBarButtonItem, Me.InstallAllPluginsBarButtonItem})
+        Me.BarManager1.Items.AddRange(New DevExpress.XtraBars.BarItem() {Me.BarButtonItem1, Me.BarButtonItem2, Me.FileBarSubItem, Me.EditBarSubItem, Me.OpenBarButtonItem, Me.CopyBarButtonItem, Me.PrintBarButtonItem, Me.PrintPreviewBarButtonItem, Me.QuitBarButtonItem, Me.SaveAsBarButtonItem, Me.BarButtonItem3, Me.ToolsBarSubItem, Me.SettingsBarButtonItem, Me.BarButtonItem4, Me.HelpBarSubItem, Me.AboutBarButtonItem, Me.CloseBarButtonItem, Me.FindBarButtonItem, Me.ReloadBarButtonItem, Me.RegisterDemoBarButtonItem, Me.CloseDemoNoticeBarButtonItem, Me.BarEditItem1, Me.FindBarButtonItem4, Me.CloseFindBarButtonItem, Me.ZoomInBarButtonItem, Me.ZoomOutBarButtonItem, Me.SizeBarStaticItem, Me.DateModifiedBarStaticItem, Me.FileTypeBarStaticItem, Me.FileNameBarStaticItem, Me.ResetZoomBarButtonItem, Me.FindNextBarButtonItem, Me.OpenBarButtonItem3, Me.CloseBarButtonItem3, Me.FirstBarButtonItem3, Me.PreviousBarButtonItem3, Me.NextBarButtonItem3, Me.LastBarButtonItem3, Me.FindBarButtonItem3, Me.PrintBarButtonItem3, Me.ZoomInBarButtonItem3, Me.ZoomOutBarButtonItem3, Me.SaveAsBarButtonItem3, Me.ReloadBarButtonItem3, Me.ResetZoomBarButtonItem3, Me.RegisterNowBarButtonItem, Me.LanguageBarSubItem, Me.BarButtonItem5, Me.RegisterBarButtonItem, Me.BarButtonItem6, Me.SaveBarButtonItem3, Me.SaveBarButtonItem, Me.SendBarButtonItem, Me.ZipBarLargeButtonItem, Me.BarButtonItem7, Me.UndoChangesBarLargeButtonItem, Me.MailSettingsBarButtonItem, Me.UndoAllChangesBarButtonItem, Me.LanguageBarButtonItem, Me.ShareBarLargeButtonItem, Me.PasteBarButtonItem, Me.RegisterBarLargeButtonItem, Me.NewTabBarButtonItem, Me.CloseAllBarButtonItem, Me.UndoBarLargeButtonItem3, Me.RedoBarLargeButtonItem3, Me.SettingsBarLargeButtonItem, Me.UndoBarButtonItem, Me.RedoBarButtonItem, Me.VisualizationsBarButtonItem, Me.ClearLicenseBarButtonItem, Me.SupportBarButtonItem, Me.UpdateBarButtonItem, Me.InstallAllPluginsBarButtonItem})
         Me.BarManager1.MainMenu = Me.Bar2
         Me.BarManager1.MaxItemId = 110
         Me.BarManager1.RepositoryItems.AddRange(New DevExpress.XtraEditors.Repository.RepositoryItem() {Me.RepositoryItemTextEdit1})

@@ -22,8 +22,8 @@ Partial Public Class MainForm
     Private WithEvents UndoBarLargeButtonItem3 As DevExpress.XtraBars.BarLargeButtonItem
     Private WithEvents RedoBarLargeButtonItem3 As DevExpress.XtraBars.BarLargeButtonItem
     Private WithEvents SettingsBarLargeButtonItem As BarLargeButtonItem
-    Private WithEvents UndoBarLargeButtonItem As BarButtonItem
-    Private WithEvents RedoBarLargeButtonItem As BarButtonItem
+    Private WithEvents UndoBarButtonItem As BarButtonItem
+    Private WithEvents RedoBarButtonItem As BarButtonItem
     Private WithEvents VisualizationsBarButtonItem As BarButtonItem
     Private WithEvents ClearLicenseBarButtonItem As DevExpress.XtraBars.BarButtonItem
     Private WithEvents SupportBarButtonItem As DevExpress.XtraBars.BarButtonItem
@@ -75,8 +75,8 @@ Partial Public Class MainForm
         MailSettingsBarButtonItem.Caption = Translator.MainInstance.TranslateString(MailSettingsBarButtonItem.Caption)
         ShareBarLargeButtonItem.Caption = Translator.MainInstance.TranslateString(ShareBarLargeButtonItem.Caption)
         SettingsBarLargeButtonItem.Caption = Translator.MainInstance.TranslateString(SettingsBarLargeButtonItem.Caption)
-        UndoBarLargeButtonItem.Caption = Translator.MainInstance.TranslateString(UndoBarLargeButtonItem.Caption)
-        RedoBarLargeButtonItem.Caption = Translator.MainInstance.TranslateString(RedoBarLargeButtonItem.Caption)
+        UndoBarButtonItem.Caption = Translator.MainInstance.TranslateString(UndoBarButtonItem.Caption)
+        RedoBarButtonItem.Caption = Translator.MainInstance.TranslateString(RedoBarButtonItem.Caption)
         UndoBarLargeButtonItem3.Caption = Translator.MainInstance.TranslateString(UndoBarLargeButtonItem3.Caption)
         RedoBarLargeButtonItem3.Caption = Translator.MainInstance.TranslateString(RedoBarLargeButtonItem3.Caption)
         ZipBarLargeButtonItem.Caption = Translator.MainInstance.TranslateString(ZipBarLargeButtonItem.Caption)
@@ -342,12 +342,12 @@ Partial Public Class MainForm
         PreviousBarButtonItem3.Enabled = FirstBarButtonItem3.Enabled
         NextBarButtonItem3.Enabled = FirstBarButtonItem3.Enabled
         LastBarButtonItem3.Enabled = FirstBarButtonItem3.Enabled
-        UndoBarLargeButtonItem.Enabled = hasViewer AndAlso viewer.CanUndo
-        UndoBarLargeButtonItem3.Enabled = UndoBarLargeButtonItem.Enabled
-        UndoAllChangesBarButtonItem.Enabled = UndoBarLargeButtonItem.Enabled
-        UndoChangesBarLargeButtonItem.Enabled = UndoBarLargeButtonItem.Enabled
-        RedoBarLargeButtonItem.Enabled = hasViewer AndAlso viewer.CanRedo
-        RedoBarLargeButtonItem3.Enabled = RedoBarLargeButtonItem.Enabled
+        UndoBarButtonItem.Enabled = hasViewer AndAlso viewer.CanUndo
+        UndoBarLargeButtonItem3.Enabled = UndoBarButtonItem.Enabled
+        UndoAllChangesBarButtonItem.Enabled = UndoBarButtonItem.Enabled
+        UndoChangesBarLargeButtonItem.Enabled = UndoBarButtonItem.Enabled
+        RedoBarButtonItem.Enabled = hasViewer AndAlso viewer.CanRedo
+        RedoBarLargeButtonItem3.Enabled = RedoBarButtonItem.Enabled
         ShareBarLargeButtonItem.Enabled = hasViewer AndAlso viewer.SupportsFacebook
         SendBarButtonItem.Enabled = hasViewer AndAlso Not String.IsNullOrEmpty(viewer.OpenFilePath)
         ZipBarLargeButtonItem.Enabled = SendBarButtonItem.Enabled
@@ -531,12 +531,12 @@ Partial Public Class MainForm
         SelectedViewer().LastPage()
     End Sub
 
-    Private Sub UndoBarLargeButtonItem_ItemClick(ByVal sender As Object, ByVal e As ItemClickEventArgs) Handles UndoBarLargeButtonItem.ItemClick, UndoBarLargeButtonItem3.ItemClick
+    Private Sub UndoBarButtonItem_ItemClick(ByVal sender As Object, ByVal e As ItemClickEventArgs) Handles UndoBarButtonItem.ItemClick, UndoBarLargeButtonItem3.ItemClick
         SelectedViewer().Undo()
         UpdateViewerCommands()
     End Sub
 
-    Private Sub RedoBarLargeButtonItem_ItemClick(ByVal sender As Object, ByVal e As ItemClickEventArgs) Handles RedoBarLargeButtonItem.ItemClick, RedoBarLargeButtonItem3.ItemClick
+    Private Sub RedoBarButtonItem_ItemClick(ByVal sender As Object, ByVal e As ItemClickEventArgs) Handles RedoBarButtonItem.ItemClick, RedoBarLargeButtonItem3.ItemClick
         SelectedViewer().Redo()
         UpdateViewerCommands()
     End Sub

@@ -240,18 +240,18 @@ Public Class MainFormTests
         Application.DoEvents()
         Dim view As Views.Picture.PictureView = Tabs.SelectedTabPage.Controls.OfType(Of Views.Picture.PictureView)().Single()
         Dim rotate As BarItem = CType(GetType(Views.Picture.PictureView).GetField("rotateCWBarButtonItem", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(view), BarItem)
-        Assert.False(Member(Of BarItem)("UndoBarLargeButtonItem").Enabled)
+        Assert.False(Member(Of BarItem)("UndoBarButtonItem").Enabled)
 
         rotate.PerformClick()
         rotate.PerformClick()
-        Assert.True(Member(Of BarItem)("UndoBarLargeButtonItem").Enabled)
-        Click("UndoBarLargeButtonItem")
-        Assert.True(Member(Of BarItem)("RedoBarLargeButtonItem").Enabled)
-        Click("RedoBarLargeButtonItem")
-        Assert.False(Member(Of BarItem)("RedoBarLargeButtonItem").Enabled)
+        Assert.True(Member(Of BarItem)("UndoBarButtonItem").Enabled)
+        Click("UndoBarButtonItem")
+        Assert.True(Member(Of BarItem)("RedoBarButtonItem").Enabled)
+        Click("RedoBarButtonItem")
+        Assert.False(Member(Of BarItem)("RedoBarButtonItem").Enabled)
         Click("UndoAllChangesBarButtonItem")
         Assert.False(Tabs.SelectedTabPage.Controls.OfType(Of Views.Picture.PictureView)().Single().CanUndo)
-        Assert.False(Member(Of BarItem)("UndoBarLargeButtonItem").Enabled)
+        Assert.False(Member(Of BarItem)("UndoBarButtonItem").Enabled)
     End Sub
 
 End Class
