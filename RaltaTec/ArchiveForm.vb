@@ -27,7 +27,7 @@ Public Class ArchiveForm
         CType(Me, ITranslatable).Translate()
     End Sub
 
-    Private Sub AddAttachmentButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles AddFilesButton.Click
+    Private Sub AddFilesButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles AddFilesButton.Click
         If Not OpenFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then Return
 
         For Each FileName As String In OpenFileDialog1.FileNames
@@ -38,7 +38,7 @@ Public Class ArchiveForm
         Next
     End Sub
 
-    Private Sub RemoveAttachmentButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RemoveFilesButton.Click
+    Private Sub RemoveFilesButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RemoveFilesButton.Click
         If FilesListBoxControl.SelectedItem Is Nothing Then Return
         FilesListBoxControl.Items.Remove(FilesListBoxControl.SelectedItem)
     End Sub
