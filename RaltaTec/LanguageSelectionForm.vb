@@ -36,8 +36,6 @@ Public Class LanguageSelectionForm
 
     Private Sub LanguageSelectionForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
-            Dim CommandLine As String() = System.Environment.GetCommandLineArgs()
-
             ' A missing Langs folder throws in GetFiles, and the error is shown by the Catch.
             Dim LanguagesDirectory As DirectoryInfo = New DirectoryInfo(Path.Combine(Application.StartupPath, "Langs"))
             Me.LanguagesGrid.DataSource = AvailableLanguagesList

@@ -55,7 +55,6 @@ Partial Class MyApplication
 				End Select
 			End If
 
-			Dim files() As String = Environment.GetCommandLineArgs()
 			LicenseManager.CheckLicense()
 
 			If Not My.Settings.LanguageSelected Then
