@@ -464,11 +464,10 @@ public class PlayerView : Viewer, ITranslatable {
             {
                 m_factory = new MediaPlayerFactory(false);
 
-                IMediaPlayerFactory factory = m_factory;
                 List<string> optsList = new List<string>{ OpenFilePath};
-                playlist = factory.CreateMediaList<IMediaList>(optsList);
+                playlist = m_factory.CreateMediaList<IMediaList>(optsList);
 
-                player = factory.CreateMediaListPlayer<IMediaListPlayer>(playlist);
+                player = m_factory.CreateMediaListPlayer<IMediaListPlayer>(playlist);
                 ((IMediaListPlayer) player).InnerPlayer.WindowHandle = screen.Handle;
 
                 volumeTrackBar.Value = ((IMediaListPlayer) player).InnerPlayer.Volume;
