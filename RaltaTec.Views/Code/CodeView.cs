@@ -155,11 +155,11 @@ namespace RaltaTec.Views.Code {
 
 		public override void SaveAs() {
 			string oldFileName = textEditorControl1.FileName;
-			string extNoDot = Path.GetExtension(textEditorControl1.FileName);
+			string extension = Path.GetExtension(textEditorControl1.FileName);
 			saveFileDialog1.FileName = Path.GetFileNameWithoutExtension(textEditorControl1.FileName);
 			// The extension still has its dot, so Substring(1) removes it. For example, "Main.cs"
 			// gives "CS File|*.cs|Text File|*.txt|All Files|*.*".
-			saveFileDialog1.Filter = string.Format("{0} File|*.{1}|Text File|*.txt|All Files|*.*", extNoDot.Substring(1).ToUpper(), extNoDot.Substring(1));
+			saveFileDialog1.Filter = string.Format("{0} File|*.{1}|Text File|*.txt|All Files|*.*", extension.Substring(1).ToUpper(), extension.Substring(1));
 			if (saveFileDialog1.ShowDialog() == DialogResult.OK) {
 				textEditorControl1.SaveFile(saveFileDialog1.FileName);
 				// The path is updated before the event is raised so handlers read the new name.
