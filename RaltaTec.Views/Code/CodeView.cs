@@ -154,7 +154,6 @@ namespace RaltaTec.Views.Code {
 		}
 
 		public override void SaveAs() {
-			string oldFileName = textEditorControl1.FileName;
 			string extension = Path.GetExtension(textEditorControl1.FileName);
 			saveFileDialog1.FileName = Path.GetFileNameWithoutExtension(textEditorControl1.FileName);
 			// The extension still has its dot, so Substring(1) removes it. For example, "Main.cs"
