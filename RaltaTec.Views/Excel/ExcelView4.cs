@@ -321,12 +321,12 @@ namespace RaltaTec.Views.Excel
             // Reaches into the dialog's child controls by position and casts them, so this depends
             // on the first control being a SplitContainer whose first panel starts with a
             // TreeView; a different layout makes the cast or the indexing throw.
-            SplitContainer form = (SplitContainer)rangeExplorer.Controls[0];
+            SplitContainer splitContainer = (SplitContainer)rangeExplorer.Controls[0];
 
-            TreeView form2 = (TreeView)form.Panel1.Controls[0];
+            TreeView treeView = (TreeView)splitContainer.Panel1.Controls[0];
             // Removes the sixth child of the first tree node before the dialog is shown; it throws
             // if the tree has fewer nodes.
-            form2.Nodes[0].Nodes[5].Remove();
+            treeView.Nodes[0].Nodes[5].Remove();
             rangeExplorer.ShowDialog(this);
             rangeExplorer.Dispose();
         }
