@@ -236,10 +236,10 @@ namespace RaltaTec.Views.Picture
             colorBarEditItem.EditValue = paintForm.EnvironmentPrimaryColor;
             fontBarEditItem.EditValue = paintForm.EnvironmentFontFamily.Name;
             fontSizeBarEditItem.EditValue = paintForm.EnvironmentFont.Size;
-            toggleBoldBarButtonItem.Down = (((int)paintForm.EnvironmentFontStyle & (int)FontStyle.Bold) == (int)FontStyle.Bold);
-            toggleItalicBarButtonItem.Down = (((int)paintForm.EnvironmentFontStyle & (int)FontStyle.Italic) == (int)FontStyle.Italic);
-            toggleUnderlineBarButtonItem.Down = (((int)paintForm.EnvironmentFontStyle & (int)FontStyle.Underline) == (int)FontStyle.Underline);
-            toggleStrikethroughBarButtonItem.Down = (((int)paintForm.EnvironmentFontStyle & (int)FontStyle.Strikeout) == (int)FontStyle.Strikeout);
+            toggleBoldBarButtonItem.Down = ((paintForm.EnvironmentFontStyle & FontStyle.Bold) == FontStyle.Bold);
+            toggleItalicBarButtonItem.Down = ((paintForm.EnvironmentFontStyle & FontStyle.Italic) == FontStyle.Italic);
+            toggleUnderlineBarButtonItem.Down = ((paintForm.EnvironmentFontStyle & FontStyle.Underline) == FontStyle.Underline);
+            toggleStrikethroughBarButtonItem.Down = ((paintForm.EnvironmentFontStyle & FontStyle.Strikeout) == FontStyle.Strikeout);
             brushWidthBarEditItem.EditValue = paintForm.EnvironmentPenWidth;
             paintForm.OP(filePath);
             if (LicenseManager.CurrentLicense == LicenseType.Demo)
