@@ -480,8 +480,8 @@ namespace UniversalFileOpener.Views.Pptx
             int HeightImage = ((Aspose.Slides.PPImage)currentPresentation.Pictures[currentPresentation.Pictures.Count - 1]).Image.Height * 4;
             int widthSlide = slide.Background.Width;
             int heightSlide = slide.Background.Height;
-            int X = Convert.ToInt32(widthSlide / 2 - WidthImage / 2);
-            int y = Convert.ToInt32(heightSlide / 2 - HeightImage / 2);
+            int X = widthSlide / 2 - WidthImage / 2;
+            int y = heightSlide / 2 - HeightImage / 2;
             // The picture frame fills the whole slide, from 0,0 at slide width by height, whatever
             // the picture's own proportions are.
             slide.Shapes.AddPictureFrame(picpos, 0, 0, widthSlide, heightSlide);
