@@ -584,7 +584,6 @@ namespace UniversalFileOpener.Views.Pptx
 
         protected virtual void UploadSlideToFacebook()
         {
-            int imageindex = 0;
             string folder = Globals.GetFvpTempPath();
             List<string> files = new List<string>();
             // Every slide is rendered at full scale to the temporary folder as pageN.png, where N
@@ -592,7 +591,6 @@ namespace UniversalFileOpener.Views.Pptx
             for (int pos = 1; pos <= currentPresentation.Slides.LastSlidePosition; pos++)
             {
                 Aspose.Slides.Slide sld = GetSlideByPosition(currentPresentation, pos);
-                string fname = Path.Combine(Globals.GetFvpTempPath(), pos.ToString() +".png");
                 System.Drawing.Image img = sld.GetThumbnail(1, 1);
                 string tempfile = Path.Combine(folder, string.Format("page{0}.png", pos));
                 files.Add(tempfile);
