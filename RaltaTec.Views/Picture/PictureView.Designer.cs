@@ -805,7 +805,7 @@ namespace RaltaTec.Views.Picture
             this.Controls.Add(this.barDockControlTop);
             this.Name = "PictureView";
             this.Size = new System.Drawing.Size(1450, 698);
-            this.Resize += new System.EventHandler(this.Form1_Resize);
+            this.Resize += new System.EventHandler(this.PictureView_Resize);
             ((System.ComponentModel.ISupportInitialize)(this.barManager1)).EndInit();
             ((System.ComponentModel.ISupportInitialize)(this.toolWidthRepositoryItemSpinEdit)).EndInit();
             ((System.ComponentModel.ISupportInitialize)(this.repositoryItemColorEdit1)).EndInit();

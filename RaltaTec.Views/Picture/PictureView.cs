@@ -141,7 +141,7 @@ namespace RaltaTec.Views.Picture
             paintForm.SaveSettings();
         }
 
-        private void Form1_Resize(object sender, EventArgs e)
+        private void PictureView_Resize(object sender, EventArgs e)
         {
             // Resize can fire from InitializeComponent, before Open has created the hosted form.
             if (paintForm != null)
