@@ -114,8 +114,12 @@ namespace DevExpress.XtraRichEdit
             document.BeginPrint += (s, e) => remaining = Text;
             document.PrintPage += (s, e) =>
             {
-                e.Graphics.MeasureString(remaining, Font, e.MarginBounds.Size, StringFormat.GenericDefault, out int characters, out int lines);
-                e.Graphics.DrawString(remaining.Substring(0, characters), Font, Brushes.Black, e.MarginBounds, StringFormat.GenericDefault);
+                // Mono draws text on a printer's page 100/72 too far out in hundredths of an inch, so the printer's page is drawn in points.
+                float unit = document.PrintController.IsPreview ? 1f : 0.72f;
+                if (unit < 1f) e.Graphics.PageUnit = GraphicsUnit.Point;
+                var bounds = new RectangleF(e.MarginBounds.X * unit, e.MarginBounds.Y * unit, e.MarginBounds.Width * unit, e.MarginBounds.Height * unit);
+                e.Graphics.MeasureString(remaining, Font, bounds.Size, StringFormat.GenericDefault, out int characters, out int lines);
+                e.Graphics.DrawString(remaining.Substring(0, characters), Font, Brushes.Black, bounds, StringFormat.GenericDefault);
                 remaining = remaining.Substring(characters);
                 e.HasMorePages = characters > 0 && remaining.Length > 0;
             };

@@ -208,13 +208,16 @@ namespace ICSharpCode.TextEditor
 		/// <summary>Prints the lines that fit on this page, long lines wrapped at the margin.</summary>
 		void OnPrintPage(object sender, PrintPageEventArgs e)
 		{
-			Rectangle margins = e.MarginBounds;
+			// Mono draws text on a printer's page 100/72 too far out in hundredths of an inch, so the printer's page is drawn in points.
+			float unit = PrintDocument.PrintController.IsPreview ? 1f : 0.72f;
+			if (unit < 1f) e.Graphics.PageUnit = GraphicsUnit.Point;
+			RectangleF margins = new RectangleF(e.MarginBounds.X * unit, e.MarginBounds.Y * unit, e.MarginBounds.Width * unit, e.MarginBounds.Height * unit);
 			float y = margins.Top;
 			using (StringFormat format = new StringFormat(StringFormat.GenericTypographic)) {
-				format.SetTabStops(0f, new[] { e.Graphics.MeasureString("    ", Font, margins.Width, format).Width });
+				format.SetTabStops(0f, new[] { e.Graphics.MeasureString("    ", Font, (int)margins.Width, format).Width });
 				while (nextPrintLine < printLines.Length) {
 					string line = printLines[nextPrintLine].Length == 0 ? " " : printLines[nextPrintLine];
-					float height = e.Graphics.MeasureString(line, Font, margins.Width, format).Height;
+					float height = e.Graphics.MeasureString(line, Font, (int)margins.Width, format).Height;
 					// A line taller than a whole page still goes on a page of its own.
 					if (y + height > margins.Bottom && y > margins.Top) break;
 					e.Graphics.DrawString(line, Font, Brushes.Black, new RectangleF(margins.Left, y, margins.Width, height), format);

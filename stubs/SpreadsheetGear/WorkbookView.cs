@@ -228,26 +228,37 @@ namespace SpreadsheetGear.Windows.Forms
                 dialog.ShowDialog(this);
         }
 
-        /// <summary>The used cells of the active sheet as a ruled table, as many rows a page as fit.</summary>
+        /// <summary>The used cells of the active sheet as a ruled table, as many rows and columns a page as fit:
+        /// the pages go down the sheet's rows, then on to the columns that did not fit beside them.</summary>
         PrintDocument MakeDocument()
         {
             var document = new PrintDocument { DocumentName = Sheet.SheetName };
-            int next = 0;
-            document.BeginPrint += (s, e) => next = 0;
+            int next = 0, first = 0;
+            document.BeginPrint += (s, e) => next = first = 0;
             document.PrintPage += (s, e) =>
             {
+                // Mono draws text on a printer's page 100/72 too far out in hundredths of an inch, so the printer's page is drawn in points.
+                float unit = document.PrintController.IsPreview ? 1f : 0.72f;
+                if (unit < 1f) e.Graphics.PageUnit = GraphicsUnit.Point;
                 NPOI.SS.UserModel.ISheet sheet = Sheet;
-                int columns = 0, width = 100, height = (int)Math.Ceiling(grid.Font.GetHeight(e.Graphics)) + 6;
+                int columns = 0;
+                float width = 100 * unit, height = (float)Math.Ceiling(grid.Font.GetHeight(e.Graphics)) + 6 * unit;
                 for (int i = 0; i <= sheet.LastRowNum; i++) columns = Math.Max(columns, sheet.GetRow(i)?.LastCellNum ?? 0);
-                Rectangle bounds = e.MarginBounds;
-                int y = bounds.Top;
+                var bounds = new RectangleF(e.MarginBounds.X * unit, e.MarginBounds.Y * unit, e.MarginBounds.Width * unit, e.MarginBounds.Height * unit);
+                int fitting = Math.Max(1, (int)(bounds.Width / width));
+                float y = bounds.Top;
                 for (; next <= sheet.LastRowNum && y + height <= bounds.Bottom; next++, y += height)
-                    for (int column = 0; column < columns && bounds.Left + (column + 1) * width <= bounds.Right; column++)
+                    for (int column = first; column < columns && column < first + fitting; column++)
                     {
-                        var box = new Rectangle(bounds.Left + column * width, y, width, height);
-                        e.Graphics.DrawRectangle(Pens.Gray, box);
-                        e.Graphics.DrawString(workbook.DisplayText(sheet, next, column), grid.Font, Brushes.Black, new RectangleF(box.X + 2, box.Y + 3, box.Width - 4, box.Height - 3), StringFormat.GenericTypographic);
+                        var box = new RectangleF(bounds.Left + (column - first) * width, y, width, height);
+                        e.Graphics.DrawRectangle(Pens.Gray, box.X, box.Y, box.Width, box.Height);
+                        e.Graphics.DrawString(workbook.DisplayText(sheet, next, column), grid.Font, Brushes.Black, new RectangleF(box.X + 2 * unit, box.Y + 3 * unit, box.Width - 4 * unit, box.Height - 3 * unit), StringFormat.GenericTypographic);
                     }
+                if (next > sheet.LastRowNum && first + fitting < columns)
+                {
+                    next = 0;
+                    first += fitting;
+                }
                 e.HasMorePages = next <= sheet.LastRowNum;
             };
             return document;

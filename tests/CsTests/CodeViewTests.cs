@@ -150,6 +150,16 @@ namespace RaltaTec.Tests
 		}
 
 		[Fact]
+		public void QuickPrintWrapsALongLineWithEveryWord()
+		{
+			const string line = "// The weekly freight report says that the barges from the upper river arrived two days late because the locks at Millbrook were closed for repairs, ZEPHYR.";
+			using (CodeView view = OpenView("Freight.cs", line))
+			{
+				Assert.Equal(line, PrintedPages.Words(view.QuickPrint));
+			}
+		}
+
+		[Fact]
 		public void JspOpensWithJavaHighlighting()
 		{
 			using (CodeView view = OpenView("index.jsp", "<% out.println(1); %>"))

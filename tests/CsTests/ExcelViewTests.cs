@@ -258,6 +258,20 @@ namespace RaltaTec.Tests
 			Assert.Single(Answer(view.PrintPreview, dialog => dialog.Close()).OfType<PrintPreviewDialog>());
 		}
 
+		// A page holds six columns: G is printed on a page of its own.
+		[Fact]
+		public void QuickPrintPrintsEveryUsedColumnInItsBox()
+		{
+			ExcelView4 view = Open("Prices.xlsx");
+			Type(view, "F", 1, "Fennel");
+			Type(view, "G", 1, "Ginger");
+
+			string words = PrintedPages.Words(view.QuickPrint);
+
+			Assert.StartsWith("Item Price Fennel Apples 1.5", words);
+			Assert.EndsWith("Ginger", words);
+		}
+
 		[Fact]
 		public void ContextMenuLacksTheRemovedItemsAndSpeaksGerman()
 		{
