@@ -105,6 +105,9 @@ namespace RaltaTec.Views.Pdf
         {
             base.Print();
             this.OpenFileForPrinting();
+            // Mono's print and preview dialogs leave their print controllers on the shared document,
+            // so each command starts from a plain one.
+            this.printDocument.PrintController = new StandardPrintController();
             this.isPrintPreview = false;
             // Printing only happens when the user confirms the dialog.
             if (this.printDialog1.ShowDialog() == DialogResult.OK)
@@ -117,6 +120,7 @@ namespace RaltaTec.Views.Pdf
         {
             base.PrintPreview();
             this.OpenFileForPrinting();
+            this.printDocument.PrintController = new StandardPrintController();
             isPrintPreview = true;
 
             this.printPreviewDialog.ShowDialog();
@@ -126,6 +130,7 @@ namespace RaltaTec.Views.Pdf
         {
             base.QuickPrint();
             this.OpenFileForPrinting();
+            this.printDocument.PrintController = new StandardPrintController();
             this.printDocument.Print();
         }
 

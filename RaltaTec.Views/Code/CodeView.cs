@@ -228,6 +228,9 @@ namespace RaltaTec.Views.Code {
 		public override void Print() {
 			base.Print();
 
+			// Mono's print and preview dialogs leave their print controllers on the shared document,
+			// so each command starts from a plain one.
+			textEditorControl1.PrintDocument.PrintController = new System.Drawing.Printing.StandardPrintController();
 			// The document is attached before the dialog is shown so the chosen printer settings
 			// apply to it.
 			PrintDialog1.Document = textEditorControl1.PrintDocument;
@@ -242,6 +245,7 @@ namespace RaltaTec.Views.Code {
 
 
 			// Prints straight away with the current printer settings, without a dialog.
+			textEditorControl1.PrintDocument.PrintController = new System.Drawing.Printing.StandardPrintController();
 			textEditorControl1.PrintDocument.Print();
 
 		}
@@ -331,6 +335,7 @@ namespace RaltaTec.Views.Code {
 			base.PrintPreview();
 
 			// Preview uses the same PrintDocument as Print, so it shows what will be printed.
+			textEditorControl1.PrintDocument.PrintController = new System.Drawing.Printing.StandardPrintController();
 			PrintPreviewDialog1.Document = textEditorControl1.PrintDocument;
 			PrintPreviewDialog1.ShowDialog();
 		}

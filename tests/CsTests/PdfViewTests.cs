@@ -207,6 +207,21 @@ namespace RaltaTec.Tests
 			Assert.Equal(Enumerable.Repeat(new Size(850, 1100), 3), papers);
 		}
 
+		// Print, Print Preview and Quick Print share one document, on which Mono's dialogs leave their print controllers.
+		[Fact]
+		public void PrintAndPrintPreviewEachDoTheirOwnJobInEitherOrder()
+		{
+			Open("Three.pdf");
+			PrintDocument document = Field<PrintDocument>("printDocument");
+			var previewed = new List<bool>();
+			document.PrintPage += (s, e) => previewed.Add(document.PrintController.IsPreview);
+
+			Assert.StartsWith("Alpha", PrintedPages.Words(() => Answering(view.Print, dialog => { if (dialog.Text == "Print") Press(dialog, "OK"); })));
+			Answering(view.PrintPreview, dialog => { if (previewed.Count == 6) dialog.Close(); });
+			Assert.Equal(new[] { false, false, false, true, true, true }, previewed);
+			Assert.StartsWith("Alpha", PrintedPages.Words(view.QuickPrint));
+		}
+
 		[Fact]
 		public void ExportAsTextWritesEachPagesText()
 		{
