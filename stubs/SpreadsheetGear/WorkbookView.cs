@@ -183,6 +183,10 @@ namespace SpreadsheetGear.Windows.Forms
         {
             string text = Clipboard.GetText();
             if (string.IsNullOrEmpty(text) || grid.CurrentCell == null) return;
+            // An open edit would push its editor's old text over the pasted one when it ends; Mono's
+            // CancelEdit ends it without CellEndEdit.
+            grid.CancelEdit();
+            editing = new Point(-1, -1);
             string[] lines = text.TrimEnd('\r', '\n').Split('\n');
             int top = grid.CurrentCell.RowIndex, left = grid.CurrentCell.ColumnIndex;
             workbook.Change(() =>

@@ -215,6 +215,24 @@ namespace RaltaTec.Tests
 		}
 
 		[Fact]
+		public void PasteIntoTheCellBeingEditedStaysAndTakesOneUndo()
+		{
+			ExcelView4 view = Open("Prices.xlsx");
+			DataGridView grid = Grid(view);
+			grid.CurrentCell = grid[0, 1];
+			grid.BeginEdit(true);
+			Clipboard.SetText("amber");
+
+			view.Paste();
+			grid.EndEdit();
+			Application.DoEvents();
+
+			Assert.Equal("amber", Cell(view, "A", 2));
+			view.Undo();
+			Assert.Equal("Apples", Cell(view, "A", 2));
+		}
+
+		[Fact]
 		public void FindSelectsTheNextMatchingCell()
 		{
 			ExcelView4 view = Open("Prices.xlsx");
