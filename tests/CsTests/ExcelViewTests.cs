@@ -276,9 +276,9 @@ namespace RaltaTec.Tests
 			Assert.Single(Answer(view.PrintPreview, dialog => dialog.Close()).OfType<PrintPreviewDialog>());
 		}
 
-		// A page holds six columns: G is printed on a page of its own.
+		// A page holds six columns: F lies at the right edge, and G is printed on a page of its own.
 		[Fact]
-		public void QuickPrintPrintsEveryUsedColumnInItsBox()
+		public void QuickPrintPrintsEveryUsedColumn()
 		{
 			ExcelView4 view = Open("Prices.xlsx");
 			Type(view, "F", 1, "Fennel");
